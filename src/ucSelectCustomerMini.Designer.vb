@@ -1,0 +1,585 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class ucSelectCustomerMini
+    Inherits System.Windows.Forms.UserControl
+
+    'ユーザー コントロールがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows フォーム デザイナーで必要です。
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Me.gbCustomer = New System.Windows.Forms.GroupBox
+        Me.txtKana = New System.Windows.Forms.TextBox
+        Me.btnSelectCustomer = New System.Windows.Forms.Button
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.pnlNameC = New System.Windows.Forms.Panel
+        Me.rdoNameC5 = New System.Windows.Forms.RadioButton
+        Me.rdoNameC4 = New System.Windows.Forms.RadioButton
+        Me.rdoNameC3 = New System.Windows.Forms.RadioButton
+        Me.rdoNameC2 = New System.Windows.Forms.RadioButton
+        Me.rdoNameC1 = New System.Windows.Forms.RadioButton
+        Me.rdoNameC0 = New System.Windows.Forms.RadioButton
+        Me.pnlNameP = New System.Windows.Forms.Panel
+        Me.rdoNameP10 = New System.Windows.Forms.RadioButton
+        Me.rdoNameP5 = New System.Windows.Forms.RadioButton
+        Me.rdoNameP9 = New System.Windows.Forms.RadioButton
+        Me.rdoNameP4 = New System.Windows.Forms.RadioButton
+        Me.rdoNameP8 = New System.Windows.Forms.RadioButton
+        Me.rdoNameP3 = New System.Windows.Forms.RadioButton
+        Me.rdoNameP7 = New System.Windows.Forms.RadioButton
+        Me.rdoNameP2 = New System.Windows.Forms.RadioButton
+        Me.rdoNameP6 = New System.Windows.Forms.RadioButton
+        Me.rdoNameP1 = New System.Windows.Forms.RadioButton
+        Me.rdoNameP0 = New System.Windows.Forms.RadioButton
+        Me.dgvCustomer = New System.Windows.Forms.DataGridView
+        Me.colId = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colCode = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colName = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colKana = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colTel = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.lblCusotmerCount = New System.Windows.Forms.Label
+        Me.Label11 = New System.Windows.Forms.Label
+        Me.Label12 = New System.Windows.Forms.Label
+        Me.txtTel = New System.Windows.Forms.TextBox
+        Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DataGridViewTextBoxColumn2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DataGridViewTextBoxColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DataGridViewTextBoxColumn4 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DataGridViewTextBoxColumn5 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.gbCustomer.SuspendLayout()
+        Me.pnlNameC.SuspendLayout()
+        Me.pnlNameP.SuspendLayout()
+        CType(Me.dgvCustomer, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'gbCustomer
+        '
+        Me.gbCustomer.BackColor = System.Drawing.Color.Transparent
+        Me.gbCustomer.Controls.Add(Me.txtKana)
+        Me.gbCustomer.Controls.Add(Me.btnSelectCustomer)
+        Me.gbCustomer.Controls.Add(Me.Label9)
+        Me.gbCustomer.Controls.Add(Me.pnlNameC)
+        Me.gbCustomer.Controls.Add(Me.pnlNameP)
+        Me.gbCustomer.Controls.Add(Me.dgvCustomer)
+        Me.gbCustomer.Controls.Add(Me.Label1)
+        Me.gbCustomer.Controls.Add(Me.Label7)
+        Me.gbCustomer.Controls.Add(Me.Label10)
+        Me.gbCustomer.Controls.Add(Me.lblCusotmerCount)
+        Me.gbCustomer.Controls.Add(Me.Label11)
+        Me.gbCustomer.Controls.Add(Me.Label12)
+        Me.gbCustomer.Controls.Add(Me.txtTel)
+        Me.gbCustomer.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.gbCustomer.Location = New System.Drawing.Point(0, 0)
+        Me.gbCustomer.Name = "gbCustomer"
+        Me.gbCustomer.Size = New System.Drawing.Size(377, 568)
+        Me.gbCustomer.TabIndex = 0
+        Me.gbCustomer.TabStop = False
+        Me.gbCustomer.Text = "顧客抽出"
+        '
+        'txtKana
+        '
+        Me.txtKana.ImeMode = System.Windows.Forms.ImeMode.KatakanaHalf
+        Me.txtKana.Location = New System.Drawing.Point(89, 24)
+        Me.txtKana.MaxLength = 100
+        Me.txtKana.Name = "txtKana"
+        Me.txtKana.Size = New System.Drawing.Size(100, 19)
+        Me.txtKana.TabIndex = 1
+        '
+        'btnSelectCustomer
+        '
+        Me.btnSelectCustomer.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnSelectCustomer.Location = New System.Drawing.Point(294, 535)
+        Me.btnSelectCustomer.Name = "btnSelectCustomer"
+        Me.btnSelectCustomer.Size = New System.Drawing.Size(77, 27)
+        Me.btnSelectCustomer.TabIndex = 12
+        Me.btnSelectCustomer.Text = "顧客選択"
+        Me.btnSelectCustomer.UseVisualStyleBackColor = True
+        '
+        'Label9
+        '
+        Me.Label9.AutoSize = True
+        Me.Label9.Location = New System.Drawing.Point(6, 206)
+        Me.Label9.Margin = New System.Windows.Forms.Padding(3, 3, 3, 0)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(77, 12)
+        Me.Label9.TabIndex = 9
+        Me.Label9.Text = "顧客抽出結果"
+        '
+        'pnlNameC
+        '
+        Me.pnlNameC.Controls.Add(Me.rdoNameC5)
+        Me.pnlNameC.Controls.Add(Me.rdoNameC4)
+        Me.pnlNameC.Controls.Add(Me.rdoNameC3)
+        Me.pnlNameC.Controls.Add(Me.rdoNameC2)
+        Me.pnlNameC.Controls.Add(Me.rdoNameC1)
+        Me.pnlNameC.Controls.Add(Me.rdoNameC0)
+        Me.pnlNameC.Location = New System.Drawing.Point(22, 163)
+        Me.pnlNameC.Name = "pnlNameC"
+        Me.pnlNameC.Size = New System.Drawing.Size(323, 37)
+        Me.pnlNameC.TabIndex = 8
+        '
+        'rdoNameC5
+        '
+        Me.rdoNameC5.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoNameC5.Location = New System.Drawing.Point(259, 3)
+        Me.rdoNameC5.Name = "rdoNameC5"
+        Me.rdoNameC5.Size = New System.Drawing.Size(50, 30)
+        Me.rdoNameC5.TabIndex = 5
+        Me.rdoNameC5.TabStop = True
+        Me.rdoNameC5.Text = " "
+        Me.rdoNameC5.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.rdoNameC5.UseVisualStyleBackColor = True
+        '
+        'rdoNameC4
+        '
+        Me.rdoNameC4.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoNameC4.Location = New System.Drawing.Point(209, 3)
+        Me.rdoNameC4.Name = "rdoNameC4"
+        Me.rdoNameC4.Size = New System.Drawing.Size(50, 30)
+        Me.rdoNameC4.TabIndex = 4
+        Me.rdoNameC4.TabStop = True
+        Me.rdoNameC4.Text = " "
+        Me.rdoNameC4.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.rdoNameC4.UseVisualStyleBackColor = True
+        '
+        'rdoNameC3
+        '
+        Me.rdoNameC3.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoNameC3.Location = New System.Drawing.Point(159, 3)
+        Me.rdoNameC3.Name = "rdoNameC3"
+        Me.rdoNameC3.Size = New System.Drawing.Size(50, 30)
+        Me.rdoNameC3.TabIndex = 3
+        Me.rdoNameC3.TabStop = True
+        Me.rdoNameC3.Text = " "
+        Me.rdoNameC3.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.rdoNameC3.UseVisualStyleBackColor = True
+        '
+        'rdoNameC2
+        '
+        Me.rdoNameC2.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoNameC2.Location = New System.Drawing.Point(109, 3)
+        Me.rdoNameC2.Name = "rdoNameC2"
+        Me.rdoNameC2.Size = New System.Drawing.Size(50, 30)
+        Me.rdoNameC2.TabIndex = 2
+        Me.rdoNameC2.TabStop = True
+        Me.rdoNameC2.Text = " "
+        Me.rdoNameC2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.rdoNameC2.UseVisualStyleBackColor = True
+        '
+        'rdoNameC1
+        '
+        Me.rdoNameC1.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoNameC1.Location = New System.Drawing.Point(59, 3)
+        Me.rdoNameC1.Name = "rdoNameC1"
+        Me.rdoNameC1.Size = New System.Drawing.Size(50, 30)
+        Me.rdoNameC1.TabIndex = 1
+        Me.rdoNameC1.TabStop = True
+        Me.rdoNameC1.Text = " "
+        Me.rdoNameC1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.rdoNameC1.UseVisualStyleBackColor = True
+        '
+        'rdoNameC0
+        '
+        Me.rdoNameC0.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoNameC0.Location = New System.Drawing.Point(9, 3)
+        Me.rdoNameC0.Name = "rdoNameC0"
+        Me.rdoNameC0.Size = New System.Drawing.Size(50, 30)
+        Me.rdoNameC0.TabIndex = 0
+        Me.rdoNameC0.TabStop = True
+        Me.rdoNameC0.Text = "全て"
+        Me.rdoNameC0.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.rdoNameC0.UseVisualStyleBackColor = True
+        '
+        'pnlNameP
+        '
+        Me.pnlNameP.Controls.Add(Me.rdoNameP10)
+        Me.pnlNameP.Controls.Add(Me.rdoNameP5)
+        Me.pnlNameP.Controls.Add(Me.rdoNameP9)
+        Me.pnlNameP.Controls.Add(Me.rdoNameP4)
+        Me.pnlNameP.Controls.Add(Me.rdoNameP8)
+        Me.pnlNameP.Controls.Add(Me.rdoNameP3)
+        Me.pnlNameP.Controls.Add(Me.rdoNameP7)
+        Me.pnlNameP.Controls.Add(Me.rdoNameP2)
+        Me.pnlNameP.Controls.Add(Me.rdoNameP6)
+        Me.pnlNameP.Controls.Add(Me.rdoNameP1)
+        Me.pnlNameP.Controls.Add(Me.rdoNameP0)
+        Me.pnlNameP.Location = New System.Drawing.Point(22, 92)
+        Me.pnlNameP.Name = "pnlNameP"
+        Me.pnlNameP.Size = New System.Drawing.Size(323, 65)
+        Me.pnlNameP.TabIndex = 7
+        '
+        'rdoNameP10
+        '
+        Me.rdoNameP10.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoNameP10.Location = New System.Drawing.Point(259, 33)
+        Me.rdoNameP10.Name = "rdoNameP10"
+        Me.rdoNameP10.Size = New System.Drawing.Size(50, 30)
+        Me.rdoNameP10.TabIndex = 10
+        Me.rdoNameP10.TabStop = True
+        Me.rdoNameP10.Tag = "わ    "
+        Me.rdoNameP10.Text = "わ"
+        Me.rdoNameP10.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.rdoNameP10.UseVisualStyleBackColor = True
+        '
+        'rdoNameP5
+        '
+        Me.rdoNameP5.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoNameP5.Location = New System.Drawing.Point(259, 3)
+        Me.rdoNameP5.Name = "rdoNameP5"
+        Me.rdoNameP5.Size = New System.Drawing.Size(50, 30)
+        Me.rdoNameP5.TabIndex = 5
+        Me.rdoNameP5.TabStop = True
+        Me.rdoNameP5.Tag = "なにぬねの"
+        Me.rdoNameP5.Text = "な"
+        Me.rdoNameP5.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.rdoNameP5.UseVisualStyleBackColor = True
+        '
+        'rdoNameP9
+        '
+        Me.rdoNameP9.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoNameP9.Location = New System.Drawing.Point(209, 33)
+        Me.rdoNameP9.Name = "rdoNameP9"
+        Me.rdoNameP9.Size = New System.Drawing.Size(50, 30)
+        Me.rdoNameP9.TabIndex = 9
+        Me.rdoNameP9.TabStop = True
+        Me.rdoNameP9.Tag = "らりるれろ"
+        Me.rdoNameP9.Text = "ら"
+        Me.rdoNameP9.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.rdoNameP9.UseVisualStyleBackColor = True
+        '
+        'rdoNameP4
+        '
+        Me.rdoNameP4.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoNameP4.Location = New System.Drawing.Point(209, 3)
+        Me.rdoNameP4.Name = "rdoNameP4"
+        Me.rdoNameP4.Size = New System.Drawing.Size(50, 30)
+        Me.rdoNameP4.TabIndex = 4
+        Me.rdoNameP4.TabStop = True
+        Me.rdoNameP4.Tag = "たちつてと"
+        Me.rdoNameP4.Text = "た"
+        Me.rdoNameP4.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.rdoNameP4.UseVisualStyleBackColor = True
+        '
+        'rdoNameP8
+        '
+        Me.rdoNameP8.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoNameP8.Location = New System.Drawing.Point(159, 33)
+        Me.rdoNameP8.Name = "rdoNameP8"
+        Me.rdoNameP8.Size = New System.Drawing.Size(50, 30)
+        Me.rdoNameP8.TabIndex = 8
+        Me.rdoNameP8.TabStop = True
+        Me.rdoNameP8.Tag = "や ゆ よ"
+        Me.rdoNameP8.Text = "や"
+        Me.rdoNameP8.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.rdoNameP8.UseVisualStyleBackColor = True
+        '
+        'rdoNameP3
+        '
+        Me.rdoNameP3.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoNameP3.Location = New System.Drawing.Point(159, 3)
+        Me.rdoNameP3.Name = "rdoNameP3"
+        Me.rdoNameP3.Size = New System.Drawing.Size(50, 30)
+        Me.rdoNameP3.TabIndex = 3
+        Me.rdoNameP3.TabStop = True
+        Me.rdoNameP3.Tag = "さしすせそ"
+        Me.rdoNameP3.Text = "さ"
+        Me.rdoNameP3.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.rdoNameP3.UseVisualStyleBackColor = True
+        '
+        'rdoNameP7
+        '
+        Me.rdoNameP7.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoNameP7.Location = New System.Drawing.Point(109, 33)
+        Me.rdoNameP7.Name = "rdoNameP7"
+        Me.rdoNameP7.Size = New System.Drawing.Size(50, 30)
+        Me.rdoNameP7.TabIndex = 7
+        Me.rdoNameP7.TabStop = True
+        Me.rdoNameP7.Tag = "まみむめも"
+        Me.rdoNameP7.Text = "ま"
+        Me.rdoNameP7.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.rdoNameP7.UseVisualStyleBackColor = True
+        '
+        'rdoNameP2
+        '
+        Me.rdoNameP2.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoNameP2.Location = New System.Drawing.Point(109, 3)
+        Me.rdoNameP2.Name = "rdoNameP2"
+        Me.rdoNameP2.Size = New System.Drawing.Size(50, 30)
+        Me.rdoNameP2.TabIndex = 2
+        Me.rdoNameP2.TabStop = True
+        Me.rdoNameP2.Tag = "かきくけこ"
+        Me.rdoNameP2.Text = "か"
+        Me.rdoNameP2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.rdoNameP2.UseVisualStyleBackColor = True
+        '
+        'rdoNameP6
+        '
+        Me.rdoNameP6.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoNameP6.Location = New System.Drawing.Point(59, 33)
+        Me.rdoNameP6.Name = "rdoNameP6"
+        Me.rdoNameP6.Size = New System.Drawing.Size(50, 30)
+        Me.rdoNameP6.TabIndex = 6
+        Me.rdoNameP6.TabStop = True
+        Me.rdoNameP6.Tag = "はひふへほ"
+        Me.rdoNameP6.Text = "は"
+        Me.rdoNameP6.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.rdoNameP6.UseVisualStyleBackColor = True
+        '
+        'rdoNameP1
+        '
+        Me.rdoNameP1.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoNameP1.Location = New System.Drawing.Point(59, 3)
+        Me.rdoNameP1.Name = "rdoNameP1"
+        Me.rdoNameP1.Size = New System.Drawing.Size(50, 30)
+        Me.rdoNameP1.TabIndex = 1
+        Me.rdoNameP1.TabStop = True
+        Me.rdoNameP1.Tag = "あいうえお"
+        Me.rdoNameP1.Text = "あ"
+        Me.rdoNameP1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.rdoNameP1.UseVisualStyleBackColor = True
+        '
+        'rdoNameP0
+        '
+        Me.rdoNameP0.Appearance = System.Windows.Forms.Appearance.Button
+        Me.rdoNameP0.Location = New System.Drawing.Point(9, 3)
+        Me.rdoNameP0.Name = "rdoNameP0"
+        Me.rdoNameP0.Size = New System.Drawing.Size(50, 30)
+        Me.rdoNameP0.TabIndex = 0
+        Me.rdoNameP0.TabStop = True
+        Me.rdoNameP0.Tag = "     "
+        Me.rdoNameP0.Text = "なし"
+        Me.rdoNameP0.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.rdoNameP0.UseVisualStyleBackColor = True
+        '
+        'dgvCustomer
+        '
+        Me.dgvCustomer.AllowUserToAddRows = False
+        Me.dgvCustomer.AllowUserToDeleteRows = False
+        Me.dgvCustomer.AllowUserToResizeRows = False
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.Honeydew
+        Me.dgvCustomer.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvCustomer.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dgvCustomer.BackgroundColor = System.Drawing.Color.WhiteSmoke
+        Me.dgvCustomer.ColumnHeadersHeight = 25
+        Me.dgvCustomer.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.dgvCustomer.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colId, Me.colCode, Me.colName, Me.colKana, Me.colTel})
+        Me.dgvCustomer.Location = New System.Drawing.Point(6, 221)
+        Me.dgvCustomer.MultiSelect = False
+        Me.dgvCustomer.Name = "dgvCustomer"
+        Me.dgvCustomer.ReadOnly = True
+        Me.dgvCustomer.RowHeadersVisible = False
+        Me.dgvCustomer.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
+        Me.dgvCustomer.RowTemplate.Height = 21
+        Me.dgvCustomer.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dgvCustomer.Size = New System.Drawing.Size(365, 308)
+        Me.dgvCustomer.TabIndex = 11
+        '
+        'colId
+        '
+        Me.colId.HeaderText = "*****CustomerId"
+        Me.colId.Name = "colId"
+        Me.colId.ReadOnly = True
+        Me.colId.Visible = False
+        '
+        'colCode
+        '
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colCode.DefaultCellStyle = DataGridViewCellStyle2
+        Me.colCode.HeaderText = "顧客番号"
+        Me.colCode.Name = "colCode"
+        Me.colCode.ReadOnly = True
+        Me.colCode.Width = 85
+        '
+        'colName
+        '
+        Me.colName.HeaderText = "顧客名"
+        Me.colName.Name = "colName"
+        Me.colName.ReadOnly = True
+        '
+        'colKana
+        '
+        Me.colKana.HeaderText = "カナ"
+        Me.colKana.Name = "colKana"
+        Me.colKana.ReadOnly = True
+        '
+        'colTel
+        '
+        Me.colTel.HeaderText = "電話番号"
+        Me.colTel.Name = "colTel"
+        Me.colTel.ReadOnly = True
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(195, 52)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(36, 12)
+        Me.Label1.TabIndex = 5
+        Me.Label1.Text = "を含む"
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(195, 27)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(36, 12)
+        Me.Label7.TabIndex = 2
+        Me.Label7.Text = "を含む"
+        '
+        'Label10
+        '
+        Me.Label10.AutoSize = True
+        Me.Label10.Location = New System.Drawing.Point(20, 77)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(53, 12)
+        Me.Label10.TabIndex = 6
+        Me.Label10.Text = "50音検索"
+        '
+        'lblCusotmerCount
+        '
+        Me.lblCusotmerCount.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblCusotmerCount.Location = New System.Drawing.Point(252, 206)
+        Me.lblCusotmerCount.Name = "lblCusotmerCount"
+        Me.lblCusotmerCount.Size = New System.Drawing.Size(119, 12)
+        Me.lblCusotmerCount.TabIndex = 10
+        Me.lblCusotmerCount.Text = "表示件数         0 件"
+        Me.lblCusotmerCount.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label11
+        '
+        Me.Label11.AutoSize = True
+        Me.Label11.Location = New System.Drawing.Point(20, 52)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(62, 12)
+        Me.Label11.TabIndex = 3
+        Me.Label11.Text = "電話番号に"
+        '
+        'Label12
+        '
+        Me.Label12.AutoSize = True
+        Me.Label12.Location = New System.Drawing.Point(17, 27)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(65, 12)
+        Me.Label12.TabIndex = 0
+        Me.Label12.Text = "顧客名ｶﾅに"
+        '
+        'txtTel
+        '
+        Me.txtTel.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.txtTel.Location = New System.Drawing.Point(89, 49)
+        Me.txtTel.Name = "txtTel"
+        Me.txtTel.Size = New System.Drawing.Size(100, 19)
+        Me.txtTel.TabIndex = 4
+        '
+        'DataGridViewTextBoxColumn1
+        '
+        Me.DataGridViewTextBoxColumn1.HeaderText = "*****CustomerId"
+        Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
+        Me.DataGridViewTextBoxColumn1.ReadOnly = True
+        Me.DataGridViewTextBoxColumn1.Visible = False
+        '
+        'DataGridViewTextBoxColumn2
+        '
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.DataGridViewTextBoxColumn2.DefaultCellStyle = DataGridViewCellStyle3
+        Me.DataGridViewTextBoxColumn2.HeaderText = "顧客番号"
+        Me.DataGridViewTextBoxColumn2.Name = "DataGridViewTextBoxColumn2"
+        Me.DataGridViewTextBoxColumn2.ReadOnly = True
+        Me.DataGridViewTextBoxColumn2.Width = 85
+        '
+        'DataGridViewTextBoxColumn3
+        '
+        Me.DataGridViewTextBoxColumn3.HeaderText = "顧客名"
+        Me.DataGridViewTextBoxColumn3.Name = "DataGridViewTextBoxColumn3"
+        Me.DataGridViewTextBoxColumn3.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn4
+        '
+        Me.DataGridViewTextBoxColumn4.HeaderText = "カナ"
+        Me.DataGridViewTextBoxColumn4.Name = "DataGridViewTextBoxColumn4"
+        Me.DataGridViewTextBoxColumn4.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn5
+        '
+        Me.DataGridViewTextBoxColumn5.HeaderText = "電話番号"
+        Me.DataGridViewTextBoxColumn5.Name = "DataGridViewTextBoxColumn5"
+        Me.DataGridViewTextBoxColumn5.ReadOnly = True
+        '
+        'ucSelectCustomerMini
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.Transparent
+        Me.Controls.Add(Me.gbCustomer)
+        Me.Name = "ucSelectCustomerMini"
+        Me.Size = New System.Drawing.Size(377, 568)
+        Me.gbCustomer.ResumeLayout(False)
+        Me.gbCustomer.PerformLayout()
+        Me.pnlNameC.ResumeLayout(False)
+        Me.pnlNameP.ResumeLayout(False)
+        CType(Me.dgvCustomer, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Private WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents gbCustomer As System.Windows.Forms.GroupBox
+    Private WithEvents btnSelectCustomer As System.Windows.Forms.Button
+    Private WithEvents Label9 As System.Windows.Forms.Label
+    Private WithEvents pnlNameC As System.Windows.Forms.Panel
+    Private WithEvents rdoNameC5 As System.Windows.Forms.RadioButton
+    Private WithEvents rdoNameC4 As System.Windows.Forms.RadioButton
+    Private WithEvents rdoNameC3 As System.Windows.Forms.RadioButton
+    Private WithEvents rdoNameC2 As System.Windows.Forms.RadioButton
+    Private WithEvents rdoNameC1 As System.Windows.Forms.RadioButton
+    Private WithEvents rdoNameC0 As System.Windows.Forms.RadioButton
+    Private WithEvents pnlNameP As System.Windows.Forms.Panel
+    Private WithEvents rdoNameP10 As System.Windows.Forms.RadioButton
+    Private WithEvents rdoNameP5 As System.Windows.Forms.RadioButton
+    Private WithEvents rdoNameP9 As System.Windows.Forms.RadioButton
+    Private WithEvents rdoNameP4 As System.Windows.Forms.RadioButton
+    Private WithEvents rdoNameP8 As System.Windows.Forms.RadioButton
+    Private WithEvents rdoNameP3 As System.Windows.Forms.RadioButton
+    Private WithEvents rdoNameP7 As System.Windows.Forms.RadioButton
+    Private WithEvents rdoNameP2 As System.Windows.Forms.RadioButton
+    Private WithEvents rdoNameP6 As System.Windows.Forms.RadioButton
+    Private WithEvents rdoNameP1 As System.Windows.Forms.RadioButton
+    Private WithEvents rdoNameP0 As System.Windows.Forms.RadioButton
+    Private WithEvents dgvCustomer As System.Windows.Forms.DataGridView
+    Private WithEvents Label1 As System.Windows.Forms.Label
+    Private WithEvents Label7 As System.Windows.Forms.Label
+    Private WithEvents Label10 As System.Windows.Forms.Label
+    Private WithEvents lblCusotmerCount As System.Windows.Forms.Label
+    Private WithEvents Label11 As System.Windows.Forms.Label
+    Private WithEvents Label12 As System.Windows.Forms.Label
+    Private WithEvents txtTel As System.Windows.Forms.TextBox
+    Private WithEvents colId As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents colCode As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents colName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents colKana As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents colTel As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents txtKana As System.Windows.Forms.TextBox
+
+End Class
