@@ -59,7 +59,7 @@ Public Class DialogActivate
 
     Private Sub DialogActivate_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        If Me.trialOver OrElse ((Not Me.buttonClicked) AndAlso Me.DialogResult <> Windows.Forms.DialogResult.OK) Then
+        If Me.trialOver OrElse ((Not Me.buttonClicked) AndAlso Me.DialogResult <> DialogResult.OK) Then
             ForceExit = True
             Application.Exit()
         End If
@@ -112,7 +112,7 @@ Public Class DialogActivate
         data("serial") = Ini.Basic.SerialCode
         data("license") = license
 
-        Dim result As String = SubmitPostData("http://www.vendor.example/PRODUCTS/CustomerManager/upd/license_check.php", data, Utf8Encoding)
+        Dim result As String = SubmitPostData("http://www.vendor.example/PRODUCTS/CustomerManager/upd/license_check.php", data, MySetting.Utf8Encoding)
 
         result = result.Replace("license=", "")
 
@@ -140,7 +140,7 @@ Public Class DialogActivate
         ElseIf CBool(e.Result) Then
             MsgBox("ライセンスキーの登録が完了しました。", MsgBoxStyle.Information, Me.Text)
             Me.trialOver = False
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            Me.DialogResult = DialogResult.OK
             Me.Close()
             Return
         Else

@@ -49,7 +49,7 @@ Public Class DialogConfirmBackup
 
         Using dcb As DialogConfirmBackup = New DialogConfirmBackup()
 
-            If dcb.ShowDialog(owner) <> Windows.Forms.DialogResult.Yes Then
+            If dcb.ShowDialog(owner) <> DialogResult.Yes Then
                 Return
             End If
 

@@ -9,6 +9,14 @@ Public Class FormContact
     Dim PanelPosition2 As Point
     Dim PanelSize1 As Size
     Dim PanelSize2 As Size
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    ''' <summary>一覧を開き、指定の対応履歴を選択する</summary>
+    Public Sub New(ByVal contactId As Long)
+        Me.New()
+        Me.TargetContactId = contactId
+    End Sub
     Private Sub FormContact_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         AddEventHandler()
 

@@ -563,8 +563,8 @@ Public Class FormSchedule
         Dim ps As New Dictionary(Of String, Object)
         ' The bounds span the whole chosen day so they compare against VAL(START_DATE). The query
         ' also carries the monthly person filter.
-        ps("@wh_START_DATE_S") = CDec(String.Format("{0:yyyyMMdd}000000", targetDate))
-        ps("@wh_START_DATE_E") = CDec(String.Format("{0:yyyyMMdd}235959", targetDate))
+        ps("@wh_START_DATE_S") = CDec(String.Format("{0:yyyyMMdd}0000", targetDate))
+        ps("@wh_START_DATE_E") = CDec(String.Format("{0:yyyyMMdd}2359", targetDate))
 
         Dim ds As New List(Of rptScheduleList.PrintData)
         Using ma As New Dsr.DB.MDBAssist(Dsr.DB.MDBAssist.OpenMode.Lock)
@@ -807,8 +807,8 @@ Public Class FormSchedule
                 ' The range runs from msMonth.StartDate to FinishDate, which may reach past the
                 ' month. The schedule table is compared numerically through VAL, and the other
                 ' tables use Date values for the same days.
-                ps("@wh_START_DATE_S") = CDec(String.Format("{0:yyyyMMdd}000000", msMonth.StartDate))
-                ps("@wh_START_DATE_E") = CDec(String.Format("{0:yyyyMMdd}235959", msMonth.FinishDate))
+                ps("@wh_START_DATE_S") = CDec(String.Format("{0:yyyyMMdd}0000", msMonth.StartDate))
+                ps("@wh_START_DATE_E") = CDec(String.Format("{0:yyyyMMdd}2359", msMonth.FinishDate))
                 ma.ExecuteReader(scheduleSql, ps)
                 Me.SetScheduleData(ma, scheduleList)
 
@@ -881,8 +881,8 @@ Public Class FormSchedule
 
             Using ma As New Dsr.DB.MDBAssist(Dsr.DB.MDBAssist.OpenMode.Lock)
                 ' The week covers TargetWeek and the six days after it.
-                ps("@wh_START_DATE_S") = CDec(String.Format("{0:yyyyMMdd}000000", Me.wsWeek.TargetWeek.AddDays(0)))
-                ps("@wh_START_DATE_E") = CDec(String.Format("{0:yyyyMMdd}235959", Me.wsWeek.TargetWeek.AddDays(6)))
+                ps("@wh_START_DATE_S") = CDec(String.Format("{0:yyyyMMdd}0000", Me.wsWeek.TargetWeek.AddDays(0)))
+                ps("@wh_START_DATE_E") = CDec(String.Format("{0:yyyyMMdd}2359", Me.wsWeek.TargetWeek.AddDays(6)))
                 ma.ExecuteReader(scheduleSql, ps)
                 Me.SetScheduleData(ma, scheduleList)
 

@@ -1,4 +1,4 @@
-<System.ComponentModel.DefaultEvent("SelectionDayChanged")> _
+﻿<System.ComponentModel.DefaultEvent("SelectionDayChanged")> _
 Partial Public Class MonthlySchedule
     Inherits UserControl
 
@@ -43,10 +43,16 @@ Partial Public Class MonthlySchedule
     End Property
 
     <System.ComponentModel.Browsable(False)> _
-    Public ReadOnly Property TargetMonth() As DateTime
+    Public Property TargetMonth() As DateTime
         Get
             Return Me._targetMonth
         End Get
+        Set(ByVal value As DateTime)
+            Dim m As New DateTime(value.Year, value.Month, 1)
+            If m = Me._targetMonth Then Return
+            Me._targetMonth = m
+            Me.RedrawCalendar()
+        End Set
     End Property
     <System.ComponentModel.Browsable(False)> _
     Public Property SelectedCell() As DayCell

@@ -66,7 +66,7 @@ Public Class rptLabelPrint12
             End If
             ' For non-family customers, and for family customers without workplace info, the name
             ' goes in the CompanyName row and the bottom name row stays empty.
-            If cd.CustomerTypeId <> CustomerType.Family Then
+            If cd.CustomerTypeId <> CustomerTypes.Personal Then
                 '家族以外の場合は名前を移すだけ
                 CompanyName = cd.CustomerName & " " & cd.CustomerRyaku
             ElseIf use_workplace_info Then

@@ -295,9 +295,7 @@ Public Class ucCustomerContact
         Dim detailhtml As String = CType(dgvRow.Cells(colContactDetail.Index).Value, String)
 
         ' The stored HTML is written straight into a new document rather than navigated to.
-        wb.Document.OpenNew(True)
-        wb.Document.Write(detailhtml)
-        wb.Refresh()
+        wb.DocumentText = detailhtml
 
         uaAttachment.Clear()
         If file_path <> "" Then

@@ -1,6 +1,6 @@
 Option Explicit On
 
-Imports Dsr
+Imports Dsr = TelreLin
 Imports Dsr.DB
 
 Public Class ucCustomerEvent

@@ -33,7 +33,7 @@ Partial Class FormEditSales
         Me.btnSelectCustomer = New System.Windows.Forms.Button()
         Me.txtCustomerName = New System.Windows.Forms.TextBox()
         Me.txtMemo = New System.Windows.Forms.TextBox()
-        Me.dgv = New TelreLin.CustomerManager.DataGridViewMove()
+        Me.dgv = New DataGridViewMove()
         Me.colProductId = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colNo = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colCode = New System.Windows.Forms.DataGridViewTextBoxColumn()

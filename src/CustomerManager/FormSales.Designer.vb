@@ -32,7 +32,7 @@ Partial Class FormSales
         Me.tsbExit = New System.Windows.Forms.ToolStripButton
         Me.tc = New System.Windows.Forms.TabControl
         Me.tpCustomer = New TelreLin.TabPageEx
-        Me.usc = New TelreLin.CustomerManager.ucSelectCustomer
+        Me.usc = New ucSelectCustomer
         Me.pnlCustomer = New TelreLin.PanelEx
         Me.pnlSales = New System.Windows.Forms.Panel
         Me.pnlDetail = New System.Windows.Forms.Panel
@@ -128,13 +128,13 @@ Partial Class FormSales
         Me.btnClear = New System.Windows.Forms.Button
         Me.btnSearch = New System.Windows.Forms.Button
         Me.tpAnalyzeDay = New TelreLin.TabPageEx
-        Me.uad = New TelreLin.CustomerManager.ucAnalyzeDay
+        Me.uad = New ucAnalyzeDay
         Me.tpAnalyzeProduct = New TelreLin.TabPageEx
-        Me.uap = New TelreLin.CustomerManager.ucAnalyzeProduct
+        Me.uap = New ucAnalyzeProduct
         Me.tpAnalyzeCustomer = New TelreLin.TabPageEx
-        Me.uac = New TelreLin.CustomerManager.ucAnalyzeCustomer
+        Me.uac = New ucAnalyzeCustomer
         Me.tpAnalyzeTantou = New TelreLin.TabPageEx
-        Me.uat = New TelreLin.CustomerManager.ucAnalyzeTantou
+        Me.uat = New ucAnalyzeTantou
         Me.tsMenu.SuspendLayout()
         Me.tc.SuspendLayout()
         Me.tpCustomer.SuspendLayout()

@@ -11,7 +11,7 @@ Namespace My
         End Sub
 
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = My.Forms.LoginForm
+            Me.MainForm = My.Forms.FormCustomer
         End Sub
 
     End Class

@@ -71,6 +71,8 @@ Namespace My
             End If
             If TypeOf e.Exception Is System.Data.OleDb.OleDbException Then
                 Dim ex As OleDb.OleDbException = DirectCast(e.Exception, OleDb.OleDbException)
+                ' Mono's OleDbException has no Errors; the handler then goes on as for other errors.
+                Try
                 For Each er As OleDb.OleDbError In ex.Errors
                     Dim err As Integer = er.NativeError
                     Select Case err
@@ -86,6 +88,8 @@ Namespace My
                     End Select
                     title += " " + er.NativeError.ToString
                 Next
+                Catch nie As NotImplementedException
+                End Try
             End If
             ' With error messages turned off, res stays Ok and the report is sent without asking;
             ' only an explicit No skips it.

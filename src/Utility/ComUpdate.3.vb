@@ -455,7 +455,7 @@ Namespace Utility
             '不要なデータ削除。
             Try
                 Sql = "SELECT CUSTOMER_ID FROM M_CUSTOMER WHERE [TEL]='000-0000-0000'"
-                ma.ExecuteReader()
+                ma.ExecuteReader(Sql)
                 Sql = _
                     vbLf & _
                     " DELETE FROM M_CUSTOMER" & vbLf & _

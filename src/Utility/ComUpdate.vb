@@ -2,8 +2,8 @@ Imports System.Windows.Forms
 Imports System.IO
 
 Imports Fensavex.Utility
-Imports Fensavex.Utility.Execute
-Imports Fensavex.Utility.Communications
+Imports TelreLin.Utility.Execute
+Imports TelreLin.Utility.Communications
 Imports Fensavex.Utility.Validation
 Imports Fensavex.Utility.Win32APIs
 Imports Fensavex.Utility.DateUtil

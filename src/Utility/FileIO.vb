@@ -10,7 +10,7 @@ Public Class FileIO
     If String.IsNullOrEmpty(initial_directory) Then
       ' An empty directory falls back to the last folder saved in the settings. If that no longer
       ' exists either, the desktop is used below.
-      initial_directory = TelreLin.Ini.Basic.LastAccessFolder
+      initial_directory = Ini.Basic.LastAccessFolder
     End If
 
     Using dialog As New OpenFileDialog
@@ -32,8 +32,8 @@ Public Class FileIO
 
       '最終アクセスディレクトリを記憶
       Dim fi As New IO.FileInfo(filename)
-      TelreLin.Ini.Basic.LastAccessFolder = fi.DirectoryName
-      TelreLin.Ini.Save()
+      Ini.Basic.LastAccessFolder = fi.DirectoryName
+      Ini.Save()
     End Using
 
     Return True
@@ -42,7 +42,7 @@ Public Class FileIO
   Public Shared Function SaveFileDialog(ByVal owner As Form, ByVal title As String, ByVal filter As String, _
                                         ByRef filename As String, Optional ByVal initial_directory As String = "") As Boolean
     If String.IsNullOrEmpty(initial_directory) Then
-      initial_directory = TelreLin.Ini.Basic.LastAccessFolder
+      initial_directory = Ini.Basic.LastAccessFolder
     End If
     Using dialog As New SaveFileDialog
       dialog.Title = title
@@ -62,8 +62,8 @@ Public Class FileIO
 
       '最終アクセスディレクトリを記憶
       Dim fi As New IO.FileInfo(filename)
-      TelreLin.Ini.Basic.LastAccessFolder = fi.DirectoryName
-      TelreLin.Ini.Save()
+      Ini.Basic.LastAccessFolder = fi.DirectoryName
+      Ini.Save()
     End Using
 
     Return True

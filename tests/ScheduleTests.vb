@@ -1,0 +1,67 @@
+''' <summary>
+''' Notices and the schedule: occurrences of a recurring notice, one changed day, a schedule on several dates.
+''' </summary>
+Public Class ScheduleTests
+
+    Private Shared Function Value(sql As String) As Object
+        Using ma As New MDBAssist(MDBAssist.OpenMode.Read)
+            Return ma.ExecuteScalar(sql, New Dictionary(Of String, Object), Nothing)
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub RecurringNoticeGetsItsOccurrencesAndOneDayIsChanged()
+        TestDb.Fresh()
+        Using f As New FormEditEvent(EditMode.Insert, -1, 1)
+            f.Show()
+            ContactTests.Ctl(Of TextBox)(f, "txtTitle").Text = "点検"
+            ContactTests.Ctl(Of TextBox)(f, "txtDetail").Text = "毎月の点検"
+            ContactTests.Ctl(Of Fensavex.Controls.CalendarTextBox)(f, "ctbStartDate").Value = #1/10/2024#
+            ContactTests.Ctl(Of ComboBox)(f, "cmbRepeatMode").SelectedValue = CInt(RepeatMode.EveryMonth)
+            ContactTests.Ctl(Of Fensavex.Controls.CalendarTextBox)(f, "ctbEndDate").Value = #4/10/2024#
+            ContactTests.Click(f, "tsbSave")
+            Assert.Equal(DialogResult.OK, f.DialogResult)
+        End Using
+        Dim id As Long = CLng(Value("SELECT EVENT_ID FROM T_EVENT WHERE TITLE = '点検'"))
+        Assert.Equal(4, CInt(Value("SELECT COUNT(*) FROM T_EVENT_DATA WHERE EVENT_ID = " & id)))
+
+        Using f As New FormEditEvent2(id, #2/10/2024#)
+            f.Show()
+            ContactTests.Ctl(Of CheckBox)(f, "chkStatus").Checked = True
+            ContactTests.Ctl(Of TextBox)(f, "txtMemo").Text = "交換済み"
+            ContactTests.Click(f, "tsbSave")
+        End Using
+        Assert.Equal("交換済み", CStr(Value("SELECT MEMO1 FROM T_EVENT_DATA WHERE EVENT_ID = " & id & " AND STATUS = 1 AND FINISH_DATE IS NOT NULL")))
+        Assert.Equal(1, CInt(Value("SELECT COUNT(*) FROM T_EVENT_DATA WHERE EVENT_ID = " & id & " AND STATUS = 1")))
+    End Sub
+
+    <Fact>
+    Public Sub ScheduleOnSeveralDatesGetsOneRowEachAndShowsInTheMonth()
+        TestDb.Fresh()
+        Using f As New FormEditSchedule(EditMode.Insert, Now)
+            f.Show()
+            ContactTests.Ctl(Of Button)(f, "btnMultiDate").PerformClick()
+            Dim msc As MultiSelectableCalendar = ContactTests.Ctl(Of MultiSelectableCalendar)(f, "msc")
+            msc.SelectedDates.Clear()
+            msc.SelectedDates.AddRange({#5/7/2024#, #5/21/2024#})
+            ContactTests.Ctl(Of ComboBox)(f, "cmbTargetHourMulti").Text = "10"
+            ContactTests.Ctl(Of ComboBox)(f, "cmbTargetMinuteMulti").Text = "30"
+            ContactTests.Ctl(Of TextBox)(f, "txtTitle").Text = "定例会議"
+            ContactTests.Ctl(Of RadioButton)(f, "rdoCompleted").Checked = True
+            ContactTests.Click(f, "tsbSave")
+            Assert.Equal(DialogResult.OK, f.DialogResult)
+        End Using
+        Assert.Equal(2, CInt(Value("SELECT COUNT(*) FROM T_SCHEDULE WHERE TITLE = '定例会議' AND STATUS = 1 AND FINISH_DATE IS NOT NULL")))
+        Assert.Equal("202405211030", CStr(Value("SELECT MAX(START_DATE) FROM T_SCHEDULE WHERE TITLE = '定例会議'")))
+
+        Dim id As Integer = CInt(Value("SELECT MIN(SCHEDULE_ID) FROM T_SCHEDULE WHERE TITLE = '定例会議'"))
+        Using f As New FormSchedule(id)
+            f.Show()
+            Application.DoEvents()
+            Dim ms As MonthlySchedule = ContactTests.Ctl(Of MonthlySchedule)(f, "msMonth")
+            Assert.Equal(#5/1/2024#, ms.TargetMonth)
+            Assert.Contains(ms.Days(#5/21/2024#).Items, Function(s) s.Title = "定例会議" AndAlso s.Status)
+        End Using
+    End Sub
+
+End Class

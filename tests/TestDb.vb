@@ -1,0 +1,35 @@
+Imports System.Reflection
+Imports TelreLin.Utility
+
+''' <summary>
+''' A fresh database for a test: the program's template, upgraded once by its own ComUpdate and filled with
+''' the sample data of a first start, copied for each test and made the current database.
+''' </summary>
+Public Module TestDb
+
+    Private upgraded As String
+
+    Public Function Fresh() As String
+        If upgraded Is Nothing Then
+            Dim dir As String = Path.Combine(Path.GetTempPath(), "telrelin_" & Guid.NewGuid().ToString("N"))
+            Directory.CreateDirectory(dir)
+            upgraded = Path.Combine(dir, "base.mdb")
+            File.Copy(MySetting.WhiteDataBaseFilename, upgraded)
+            MakeCurrent(upgraded)
+            ' The upgrade asks once whether to go on; a test has no one to answer it.
+            GetType(ComUpdate).GetField("shownCautionMessage", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, True)
+            ComUpdate.UpdateDataBase()
+            ComFunction.SetInitialData()
+        End If
+        Dim p As String = Path.Combine(Path.GetDirectoryName(upgraded), Guid.NewGuid().ToString("N") & ".mdb")
+        File.Copy(upgraded, p)
+        MakeCurrent(p)
+        Return p
+    End Function
+
+    Public Sub MakeCurrent(p As String)
+        Ini.Basic.DataBasePath = p
+        MDBAssist.SetConnectionString(p, "Admin", MySetting.DataBasePassword)
+    End Sub
+
+End Module

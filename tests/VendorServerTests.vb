@@ -1,0 +1,95 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports TelreLin.Utility
+
+''' <summary>
+''' The maker's web services through stubs/VendorServer (J51-J53, J58): update check, serial, licence refusal.
+''' </summary>
+Public Class VendorServerTests
+    Implements IDisposable
+
+    Private ReadOnly servers As New List(Of Process)
+
+    ''' <summary>Starts the stand-in with the given latest version and sends the program's requests through it.</summary>
+    Private Sub StartServer(ByVal latest As String)
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VendorServer.exe")
+        Dim p As Process = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} {2}", exe, port, latest)) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True})
+        servers.Add(p)
+        p.StandardOutput.ReadLine()
+        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & port)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each p As Process In servers
+            p.Kill()
+        Next
+        WebRequest.DefaultWebProxy = Nothing
+    End Sub
+
+    ''' <summary>Runs the action, closing each message box it shows; returns their texts.</summary>
+    Private Shared Function CloseMessageBoxes(ByVal action As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       Dim field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                       If field IsNot Nothing Then
+                                           texts.Add(CStr(field.GetValue(f)))
+                                           f.Close()
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
+            action()
+        End Using
+        Return texts
+    End Function
+
+    <Fact>
+    Public Sub CheckUpdateOffersOnlyANewerVersion()
+        TestDb.Fresh()
+        Dim app As Object = GetType(ComUpdate).Assembly.GetType("TelreLin.My.MyProject").GetProperty("Application", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim current As Version = CType(app, ApplicationServices.ApplicationBase).Info.Version
+        StartServer(New Version(current.Major, current.Minor, current.Build, current.Revision + 1).ToString())
+        Assert.Equal(CheckUpdateResult.Update, ComUpdate.CheckUpdate())
+        Assert.Equal("http://www.vendor-site.example/products/customer/download.html", ComUpdate.DownLoadUrl)
+
+        StartServer(current.ToString())
+        Assert.Equal(CheckUpdateResult.None, ComUpdate.CheckUpdate())
+    End Sub
+
+    <Fact>
+    Public Sub GetNewSerialCodeStoresASerialInTheHiddenSettings()
+        StartServer("1.0.0.0")
+        Ini.Basic.SerialCode = ""
+        ComUpdate.GetNewSerialCode()
+        Dim serial As String = Ini.Basic.SerialCode
+        Assert.False(String.IsNullOrEmpty(serial))
+        Ini.Basic.SerialCode = ""
+        Ini.HiddenLoad()
+        Assert.Equal(serial, Ini.Basic.SerialCode)
+    End Sub
+
+    <Fact>
+    Public Sub LicenceKeyIsRefusedAndTrialStays()
+        StartServer("1.0.0.0")
+        MySetting.IsTrial = True
+        Ini.Basic.LicenseCode = ""
+        Using dlg As New DialogManualActivate()
+            dlg.Show()
+            dlg.Controls.Find("txtLicense1", True)(0).Text = "ABCD-EFGH-IJKL-MNOP-QRST-UVWX"
+            Dim texts As List(Of String) = CloseMessageBoxes(Sub() CType(dlg.Controls.Find("btnOK", True)(0), Button).PerformClick())
+            Assert.Equal(New String() {"このライセンスキーは登録できません。"}, texts)
+            Assert.NotEqual(DialogResult.OK, dlg.DialogResult)
+        End Using
+        Assert.True(MySetting.IsTrial)
+        Assert.Equal("", Ini.Basic.LicenseCode)
+    End Sub
+
+End Class
