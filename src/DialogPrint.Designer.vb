@@ -30,9 +30,12 @@ Partial Class DialogPrint
         Me.tsbZoomIn = New System.Windows.Forms.ToolStripButton
         Me.tsbZoomOut = New System.Windows.Forms.ToolStripButton
         Me.tsbClose = New System.Windows.Forms.ToolStripButton
-        Me.ppcPreview = New System.Windows.Forms.PrintPreviewControl
+        Me.pnlPreview = New System.Windows.Forms.Panel
+        Me.pbPage = New System.Windows.Forms.PictureBox
         Me.pdReport = New System.Drawing.Printing.PrintDocument
         Me.tsMenu.SuspendLayout()
+        Me.pnlPreview.SuspendLayout()
+        CType(Me.pbPage, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'tsMenu
@@ -88,20 +91,31 @@ Partial Class DialogPrint
         Me.tsbClose.Name = "tsbClose"
         Me.tsbClose.Text = "閉じる(&C)"
         '
-        'ppcPreview
+        'pnlPreview
         '
-        Me.ppcPreview.AutoZoom = True
-        Me.ppcPreview.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.ppcPreview.Location = New System.Drawing.Point(0, 25)
-        Me.ppcPreview.Name = "ppcPreview"
-        Me.ppcPreview.Size = New System.Drawing.Size(784, 637)
-        Me.ppcPreview.TabIndex = 1
+        Me.pnlPreview.AutoScroll = True
+        Me.pnlPreview.BackColor = System.Drawing.SystemColors.AppWorkspace
+        Me.pnlPreview.Controls.Add(Me.pbPage)
+        Me.pnlPreview.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlPreview.Location = New System.Drawing.Point(0, 25)
+        Me.pnlPreview.Name = "pnlPreview"
+        Me.pnlPreview.Size = New System.Drawing.Size(784, 637)
+        Me.pnlPreview.TabIndex = 1
+        '
+        'pbPage
+        '
+        Me.pbPage.BackColor = System.Drawing.Color.White
+        Me.pbPage.Location = New System.Drawing.Point(10, 10)
+        Me.pbPage.Name = "pbPage"
+        Me.pbPage.Size = New System.Drawing.Size(794, 1123)
+        Me.pbPage.TabIndex = 0
+        Me.pbPage.TabStop = False
         '
         'DialogPrint
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.ClientSize = New System.Drawing.Size(784, 662)
-        Me.Controls.Add(Me.ppcPreview)
+        Me.Controls.Add(Me.pnlPreview)
         Me.Controls.Add(Me.tsMenu)
         Me.MinimizeBox = False
         Me.Name = "DialogPrint"
@@ -109,6 +123,8 @@ Partial Class DialogPrint
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         Me.tsMenu.ResumeLayout(False)
         Me.tsMenu.PerformLayout()
+        Me.pnlPreview.ResumeLayout(False)
+        CType(Me.pbPage, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -123,6 +139,7 @@ Partial Class DialogPrint
     Friend WithEvents tsbZoomIn As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsbZoomOut As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsbClose As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ppcPreview As System.Windows.Forms.PrintPreviewControl
+    Friend WithEvents pnlPreview As System.Windows.Forms.Panel
+    Friend WithEvents pbPage As System.Windows.Forms.PictureBox
     Friend WithEvents pdReport As System.Drawing.Printing.PrintDocument
 End Class

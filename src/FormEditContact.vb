@@ -100,6 +100,8 @@ Public Class FormEditContact
     Private Sub dgvBody_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvBody.SelectionChanged
         If Me.mode = EditMode.Insert OrElse Me.dgvBody.SelectedRows.Count <= 0 Then Exit Sub
         Dim row As DataGridViewRow = Me.dgvBody.SelectedRows(0)
+        ' A row being added is selected before its values are set.
+        If row.Cells(colBodyId.Index).Value Is Nothing Then Exit Sub
         Me.bodyId = CLng(row.Cells(colBodyId.Index).Value)
         Me.dtpSDate.Value = CDate(row.Cells(colBodySDate.Index).Value)
         Me.cmbWriter.SelectedValue = row.Cells(colBodyWriterId.Index).Value

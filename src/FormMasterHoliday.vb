@@ -46,7 +46,7 @@ Public Class FormMasterHoliday
     End Sub
 
     Private Sub dgv_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgv.SelectionChanged
-        If dgv.SelectedRows.Count = 0 Then Return
+        If dgv.SelectedRows.Count = 0 OrElse dgv.SelectedRows(0).Cells(colKey.Index).Value Is Nothing Then Return
         Dim row As DataGridViewRow = dgv.SelectedRows(0)
         dtpDate.Value = Date.ParseExact(CInt(row.Cells(colKey.Index).Value).ToString("00000000"), "yyyyMMdd", Nothing)
         txtName.Text = CStr(row.Cells(colName.Index).Value)

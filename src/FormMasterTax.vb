@@ -49,7 +49,7 @@ Public Class FormMasterTax
     End Sub
 
     Private Sub dgv_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgv.SelectionChanged
-        If dgv.SelectedRows.Count = 0 Then Return
+        If dgv.SelectedRows.Count = 0 OrElse dgv.SelectedRows(0).Cells(colId.Index).Value Is Nothing Then Return
         Dim row As DataGridViewRow = dgv.SelectedRows(0)
         dtpDate.Value = CDate(row.Cells(colDate.Index).Value)
         nudValue.Value = CInt(row.Cells(colValue.Index).Value)

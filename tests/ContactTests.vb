@@ -10,7 +10,7 @@ Public Class ContactTests
     End Function
 
     Friend Shared Sub Click(f As Form, name As String)
-        DirectCast(f.Controls.Find("ToolStrip1", True)(0), ToolStrip).Items(name).PerformClick()
+        f.Controls.OfType(Of ToolStrip)().First(Function(t) t.Items.ContainsKey(name)).Items(name).PerformClick()
     End Sub
 
     Private Shared Function Count(sql As String) As Integer

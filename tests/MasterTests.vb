@@ -42,7 +42,7 @@ Public Class MasterTests
             EditInList(list, "tsbInsert", "新規グループ")
             Dim dgv As DataGridView = Ctl(Of DataGridView)(list, "dgv")
             Dim row As DataGridViewRow = dgv.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(2).Value) = "新規グループ")
-            row.Selected = True
+            dgv.CurrentCell = row.Cells(1)
             EditInList(list, "tsbUpdate", "改名グループ")
             Assert.Contains(dgv.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells(2).Value) = "改名グループ")
             list.Close()
@@ -50,7 +50,7 @@ Public Class MasterTests
         End Using
         Assert.Equal(1, ImportTests.Count("SELECT COUNT(*) FROM M_GROUP WHERE GROUP_NAME = '改名グループ' AND ENABLED = 1"))
         Assert.Equal(0, ImportTests.Count("SELECT COUNT(*) FROM M_GROUP WHERE GROUP_NAME = '新規グループ'"))
-        Using cmb As New ComboBox()
+        Using cmb As New ComboBox With {.BindingContext = New BindingContext()}
             DataBase.Master.InitGroupComboBox(cmb, "")
             Assert.Contains(cmb.Items.Cast(Of ComboItem)(), Function(i) i.Name = "改名グループ")
         End Using
@@ -145,7 +145,8 @@ Public Class MasterTests
         Using f As New DialogNewDataBase()
             f.Show()
             Ctl(Of TextBox)(f, "txtPath").Text = p
-            Click(f, "btnOK")
+            ' The upgrade of the new file asks once whether to go on.
+            ImportTests.Answer(DialogResult.Yes, Sub() Click(f, "btnOK"))
             Assert.Equal(DialogResult.OK, f.DialogResult)
         End Using
         Assert.Equal(p, Ini.Basic.DataBasePath)

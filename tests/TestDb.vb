@@ -27,6 +27,24 @@ Public Module TestDb
         Return p
     End Function
 
+    ''' <summary>
+    ''' Runs a path that asks with message boxes, answering each of them with the given button.
+    ''' </summary>
+    Public Sub Answering(answer As DialogResult, action As Action)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.Modal AndAlso f.GetType().Name = "MessageBoxForm" Then f.DialogResult = answer
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
     Public Sub MakeCurrent(p As String)
         Ini.Basic.DataBasePath = p
         MDBAssist.SetConnectionString(p, "Admin", MySetting.DataBasePassword)
