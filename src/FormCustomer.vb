@@ -308,6 +308,9 @@ Public Partial Class FormCustomer
         ''前回選択していたカラムを取得
         Dim lastColumns() As String = ColumnInfo.GetCustomerListColumns()
         ''一度グリッドをクリアする
+        ' The grid is unbound while its columns are rebuilt and bound again at the end: Mono's
+        ' DataGridView binds columns only when DataSource is set.
+        dgv.DataSource = Nothing
         dgv.Columns.Clear()
 
         ''顧客ID
@@ -354,6 +357,7 @@ Public Partial Class FormCustomer
             End If
         Next
 
+        dgv.DataSource = bn.BindingSource
         System.GC.Collect()
 
     End Sub

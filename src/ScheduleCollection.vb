@@ -38,7 +38,9 @@ Public Class ScheduleCollection
         End Get
     End Property
 
-    Public Shadows Function GetEnumerator() As IEnumerator(Of Schedule) Implements IEnumerable(Of Schedule).GetEnumerator
-        Return Me.List.Cast(Of Schedule)().GetEnumerator()
+    Public Shadows Iterator Function GetEnumerator() As IEnumerator(Of Schedule) Implements IEnumerable(Of Schedule).GetEnumerator
+        For Each s As Schedule In Me.InnerList
+            Yield s
+        Next
     End Function
 End Class
