@@ -8,25 +8,6 @@ Imports TelreLin.Utility
 ''' </summary>
 Public Class ImportTests
 
-    ''' <summary>Runs the action while every message box that opens is answered with reply; returns their texts.</summary>
-    Friend Shared Function Answer(ByVal reply As DialogResult, ByVal action As Action) As List(Of String)
-        Dim texts As New List(Of String)
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       Dim field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                       If field IsNot Nothing AndAlso f.Visible Then
-                                           texts.Add(CStr(field.GetValue(f)))
-                                           f.DialogResult = reply
-                                       End If
-                                   Next
-                               End Sub
-            t.Start()
-            action()
-        End Using
-        Return texts
-    End Function
-
     Friend Shared Function Count(ByVal sql As String) As Integer
         Using ma As New MDBAssist(MDBAssist.OpenMode.Read)
             Return CInt(ma.ExecuteScalar(sql, New Dictionary(Of String, Object), 0))
@@ -47,7 +28,7 @@ Public Class ImportTests
         Next
         IO.File.WriteAllLines(file, lines, MySetting.ShiftJisEncoding)
         Dim result As Integer = -1
-        Answer(DialogResult.Yes, Sub() result = dlg.Import(dlg.Read(file)))
+        TestDb.Answering(DialogResult.Yes, Sub() result = dlg.Import(dlg.Read(file)))
         Return result
     End Function
 
@@ -150,7 +131,7 @@ Public Class ImportTests
             d.Export(file)
             d.Show()
             d.Controls.Find("txtFile", True)(0).Text = file
-            Dim texts As List(Of String) = Answer(DialogResult.Yes, Sub()
+            Dim texts As List(Of String) = TestDb.Answering(DialogResult.Yes, Sub()
                                                                         CType(d.Controls.Find("btnImport", True)(0), Button).PerformClick()
                                                                         Dim limit As Date = Now.AddSeconds(30)
                                                                         While d.Visible AndAlso Now < limit

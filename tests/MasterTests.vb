@@ -146,7 +146,7 @@ Public Class MasterTests
             f.Show()
             Ctl(Of TextBox)(f, "txtPath").Text = p
             ' The upgrade of the new file asks once whether to go on.
-            ImportTests.Answer(DialogResult.Yes, Sub() Click(f, "btnOK"))
+            TestDb.Answering(DialogResult.Yes, Sub() Click(f, "btnOK"))
             Assert.Equal(DialogResult.OK, f.DialogResult)
         End Using
         Assert.Equal(p, Ini.Basic.DataBasePath)
@@ -169,7 +169,7 @@ Public Class MasterTests
         Using f As New DialogConfirmSalesPassword()
             f.Show()
             Ctl(Of TextBox)(f, "txtPassword").Text = "wrong"
-            Assert.Single(ImportTests.Answer(DialogResult.OK, Sub() Click(f, "btnOK")))
+            Assert.Single(TestDb.Answering(DialogResult.OK, Sub() Click(f, "btnOK")))
             Assert.NotEqual(DialogResult.OK, f.DialogResult)
             Assert.Equal(DialogConfirmSalesPassword.SalesPermission.User, DialogConfirmSalesPassword.LastSalesPermission)
             Ctl(Of TextBox)(f, "txtPassword").Text = "uriage"

@@ -28,22 +28,25 @@ Public Module TestDb
     End Function
 
     ''' <summary>
-    ''' Runs a path that asks with message boxes, answering each of them with the given button.
+    ''' Runs a path that asks with message boxes, answering each of them with the given button; returns their texts.
     ''' </summary>
-    Public Sub Answering(answer As DialogResult, action As Action)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Modal AndAlso f.GetType().Name = "MessageBoxForm" Then f.DialogResult = answer
-                               Next
-                           End Sub
-        t.Start()
-        Try
+    Public Function Answering(reply As DialogResult, action As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       Dim field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                       If field IsNot Nothing AndAlso f.Visible Then
+                                           texts.Add(CStr(field.GetValue(f)))
+                                           f.DialogResult = reply
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
             action()
-        Finally
-            t.Dispose()
-        End Try
-    End Sub
+        End Using
+        Return texts
+    End Function
 
     Public Sub MakeCurrent(p As String)
         Ini.Basic.DataBasePath = p
