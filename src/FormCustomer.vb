@@ -657,6 +657,9 @@ Public Partial Class FormCustomer
         'SortBindingListクラスに追加されたメソッドで絞り込みや追加を行う。
         'このSortBindingListにすることでなぜデータのセットができるのかは未解決。
         bn.BindingSource.DataSource = New SortBindingList(Of CustomerData)(cd_list)
+        ' Bound again so that Mono's DataGridView maps the columns to the new list's properties.
+        dgv.DataSource = Nothing
+        dgv.DataSource = bn.BindingSource
 
     End Sub
 

@@ -314,13 +314,13 @@ Public Class ucAnalyzeDay
         ' without sales still show, with blank cells. The query starts at midnight 31 days ago,
         ' which matches the oldest key.
         For i As Integer = 0 To 31
-            vals = New Object(8) {}
+            vals = New Object(7) {}
             Dim key As String = Now.AddDays(-i).ToString("yyyy/MM/dd")
             ' For days with sales this placeholder is replaced by MIN(SALES_DATE), the earliest
             ' sale that day.
             vals(0) = Now.AddDays(-i)
             vals(1) = Now.AddDays(-i).ToString("yyyy/MM/dd (ddd)")
-            For ii As Integer = 2 To 8
+            For ii As Integer = 2 To 7
                 vals(ii) = ""
             Next
             rows(key) = vals

@@ -105,6 +105,7 @@ Public Class MasterTests
     <Fact>
     Public Sub OptionSaveIsReadBackAndStartUpPasswordIsEnabled()
         TestDb.Fresh()
+        Ini.Schedule.WeekWidth = "1111111"
         Using f As New DialogOption(DialogOption.TabKind.Schedule)
             Ctl(Of NumericUpDown)(f, "nudRowsLimit").Value = 250
             Ctl(Of CheckBox)(f, "chkSat").Checked = False

@@ -1,3 +1,4 @@
+Imports System.Globalization
 Imports System.Reflection
 Imports TelreLin.Utility
 
@@ -10,6 +11,10 @@ Public Module TestDb
     Private upgraded As String
 
     Public Function Fresh() As String
+        ' Money is shown and read back as on Japanese Windows, as the program's start sets it.
+        Dim ja As CultureInfo = CType(CultureInfo.GetCultureInfo("ja-JP").Clone(), CultureInfo)
+        ja.NumberFormat.CurrencySymbol = "\"
+        Threading.Thread.CurrentThread.CurrentCulture = ja
         If upgraded Is Nothing Then
             Dim dir As String = Path.Combine(Path.GetTempPath(), "telrelin_" & Guid.NewGuid().ToString("N"))
             Directory.CreateDirectory(dir)

@@ -32,25 +32,6 @@ Public Class VendorServerTests
         WebRequest.DefaultWebProxy = Nothing
     End Sub
 
-    ''' <summary>Runs the action, closing each message box it shows; returns their texts.</summary>
-    Private Shared Function CloseMessageBoxes(ByVal action As Action) As List(Of String)
-        Dim texts As New List(Of String)
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       Dim field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                       If field IsNot Nothing Then
-                                           texts.Add(CStr(field.GetValue(f)))
-                                           f.Close()
-                                       End If
-                                   Next
-                               End Sub
-            t.Start()
-            action()
-        End Using
-        Return texts
-    End Function
-
     <Fact>
     Public Sub CheckUpdateOffersOnlyANewerVersion()
         TestDb.Fresh()
@@ -84,7 +65,7 @@ Public Class VendorServerTests
         Using dlg As New DialogManualActivate()
             dlg.Show()
             dlg.Controls.Find("txtLicense1", True)(0).Text = "ABCD-EFGH-IJKL-MNOP-QRST-UVWX"
-            Dim texts As List(Of String) = CloseMessageBoxes(Sub() CType(dlg.Controls.Find("btnOK", True)(0), Button).PerformClick())
+            Dim texts As List(Of String) = TestDb.Answering(DialogResult.OK, Sub() CType(dlg.Controls.Find("btnOK", True)(0), Button).PerformClick())
             Assert.Equal(New String() {"このライセンスキーは登録できません。"}, texts)
             Assert.NotEqual(DialogResult.OK, dlg.DialogResult)
         End Using

@@ -18,6 +18,11 @@ Namespace My
             Dim message As String = ""
             Dim first As Boolean = False
             Dim firstRun As Boolean = False
+            ' Amounts are written and read with the currency sign of Japanese Windows, "\" (SalesConfig.PriceFormat).
+            Dim ja As Globalization.CultureInfo = CType(Globalization.CultureInfo.GetCultureInfo("ja-JP").Clone(), Globalization.CultureInfo)
+            ja.NumberFormat.CurrencySymbol = "\"
+            Globalization.CultureInfo.DefaultThreadCurrentCulture = ja
+            Threading.Thread.CurrentThread.CurrentCulture = ja
             ' A missing settings file marks a first run; the file is created so Load always finds
             ' one.
             If Not System.IO.File.Exists(MySetting.IniFilename) Then
