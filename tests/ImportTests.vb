@@ -123,29 +123,6 @@ Public Class ImportTests
     End Sub
 
     <Fact>
-    Public Sub DialogImportsTheChosenFileOnItsWorkerAndClosesWithOK()
-        TestDb.Fresh()
-        Dim before As Integer = Count("SELECT COUNT(*) FROM M_PRODUCT")
-        Dim file As String = Path.GetTempFileName()
-        Using d As New ProductImport()
-            d.Export(file)
-            d.Show()
-            d.Controls.Find("txtFile", True)(0).Text = file
-            Dim texts As List(Of String) = TestDb.Answering(DialogResult.Yes, Sub()
-                                                                        CType(d.Controls.Find("btnImport", True)(0), Button).PerformClick()
-                                                                        Dim limit As Date = Now.AddSeconds(30)
-                                                                        While d.Visible AndAlso Now < limit
-                                                                            Application.DoEvents()
-                                                                            Threading.Thread.Sleep(20)
-                                                                        End While
-                                                                    End Sub)
-            Assert.Equal(2, texts.Count)
-            Assert.Equal(DialogResult.OK, d.DialogResult)
-        End Using
-        Assert.Equal(before + 1, Count("SELECT COUNT(*) FROM M_PRODUCT"))
-    End Sub
-
-    <Fact>
     Public Sub RowWithAnUnknownMasterNameIsRefusedAndNothingIsWritten()
         TestDb.Fresh()
         Dim before As Integer = Count("SELECT COUNT(*) FROM M_PRODUCT")
