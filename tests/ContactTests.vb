@@ -5,10 +5,6 @@ Imports System.Reflection
 ''' </summary>
 Public Class ContactTests
 
-    Friend Shared Function Ctl(Of T As Control)(f As Control, name As String) As T
-        Return DirectCast(f.Controls.Find(name, True)(0), T)
-    End Function
-
     Friend Shared Sub Click(f As Form, name As String)
         f.Controls.OfType(Of ToolStrip)().First(Function(t) t.Items.ContainsKey(name)).Items(name).PerformClick()
     End Sub

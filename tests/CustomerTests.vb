@@ -6,10 +6,6 @@ Imports TelreLin.Utility
 ''' </summary>
 Public Class CustomerTests
 
-    Private Shared Function Ctl(Of T As Control)(f As Control, name As String) As T
-        Return DirectCast(f.Controls.Find(name, True)(0), T)
-    End Function
-
     Private Shared Sub Click(f As Form, name As String)
         DirectCast(f.Controls.Find("ToolStrip1", True)(0), ToolStrip).Items(name).PerformClick()
     End Sub

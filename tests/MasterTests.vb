@@ -5,10 +5,6 @@ Imports TelreLin.Utility
 ''' </summary>
 Public Class MasterTests
 
-    Private Shared Function Ctl(Of T As Control)(f As Control, name As String) As T
-        Return DirectCast(f.Controls.Find(name, True)(0), T)
-    End Function
-
     Private Shared Sub Click(f As Form, name As String)
         Dim c As Control() = f.Controls.Find(name, True)
         If c.Length > 0 Then

@@ -60,8 +60,8 @@ Public Class PrintTests
             Assert.Equal(10, names.Select(Function(i) i.Bounds.Location).Distinct().Count())
             Assert.Equal("顧客11 ", rpt.Document.Pages(1).Items.Single(Function(i) i.Text.StartsWith("顧客")).Text)
 
-            ContactTests.Ctl(Of RadioButton)(dlg, "rdoSheet12").Checked = True
-            ContactTests.Ctl(Of NumericUpDown)(dlg, "nudStartPosition").Value = 3
+            Ctl(Of RadioButton)(dlg, "rdoSheet12").Checked = True
+            Ctl(Of NumericUpDown)(dlg, "nudStartPosition").Value = 3
             rpt = dlg.CreateReport()
             rpt.Run()
             Dim items = rpt.Document.Pages(0).Items
@@ -75,11 +75,11 @@ Public Class PrintTests
     Public Sub PreviewShowsThePagesOfTheReportOneByOne()
         Dim rows = Enumerable.Range(1, 60).Select(Function(i) New rptCustomerList.PrintData With {.CustomerCode = "C" & i}).ToList()
         Using rpt As New rptCustomerList(rows), dp As New DialogPrint("顧客一覧", rpt, False)
-            Dim ts = ContactTests.Ctl(Of ToolStrip)(dp, "tsMenu")
+            Dim ts = Ctl(Of ToolStrip)(dp, "tsMenu")
             Assert.Equal("1 / 3 ページ", ts.Items("tslPage").Text)
             ts.Items("tsbNext").PerformClick()
             Assert.Equal("2 / 3 ページ", ts.Items("tslPage").Text)
-            Assert.NotNull(ContactTests.Ctl(Of PictureBox)(dp, "pbPage").Image)
+            Assert.NotNull(Ctl(Of PictureBox)(dp, "pbPage").Image)
         End Using
     End Sub
 End Class

@@ -5,10 +5,6 @@ Imports TelreLin.CustomerManager
 ''' </summary>
 Public Class SalesTests
 
-    Private Shared Function Ctl(Of T As Control)(f As Control, name As String) As T
-        Return DirectCast(f.Controls.Find(name, True)(0), T)
-    End Function
-
     Private Shared Sub Click(f As Form, name As String)
         f.Controls.OfType(Of ToolStrip)().SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)()).First(Function(i) i.Name = name).PerformClick()
     End Sub

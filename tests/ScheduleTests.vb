@@ -14,11 +14,11 @@ Public Class ScheduleTests
         TestDb.Fresh()
         Using f As New FormEditEvent(EditMode.Insert, -1, 1)
             f.Show()
-            ContactTests.Ctl(Of TextBox)(f, "txtTitle").Text = "点検"
-            ContactTests.Ctl(Of TextBox)(f, "txtDetail").Text = "毎月の点検"
-            ContactTests.Ctl(Of Fensavex.Controls.CalendarTextBox)(f, "ctbStartDate").Value = #1/10/2024#
-            ContactTests.Ctl(Of ComboBox)(f, "cmbRepeatMode").SelectedValue = CInt(RepeatMode.EveryMonth)
-            ContactTests.Ctl(Of Fensavex.Controls.CalendarTextBox)(f, "ctbEndDate").Value = #4/10/2024#
+            Ctl(Of TextBox)(f, "txtTitle").Text = "点検"
+            Ctl(Of TextBox)(f, "txtDetail").Text = "毎月の点検"
+            Ctl(Of Fensavex.Controls.CalendarTextBox)(f, "ctbStartDate").Value = #1/10/2024#
+            Ctl(Of ComboBox)(f, "cmbRepeatMode").SelectedValue = CInt(RepeatMode.EveryMonth)
+            Ctl(Of Fensavex.Controls.CalendarTextBox)(f, "ctbEndDate").Value = #4/10/2024#
             ContactTests.Click(f, "tsbSave")
             Assert.Equal(DialogResult.OK, f.DialogResult)
         End Using
@@ -27,8 +27,8 @@ Public Class ScheduleTests
 
         Using f As New FormEditEvent2(id, #2/10/2024#)
             f.Show()
-            ContactTests.Ctl(Of CheckBox)(f, "chkStatus").Checked = True
-            ContactTests.Ctl(Of TextBox)(f, "txtMemo").Text = "交換済み"
+            Ctl(Of CheckBox)(f, "chkStatus").Checked = True
+            Ctl(Of TextBox)(f, "txtMemo").Text = "交換済み"
             ContactTests.Click(f, "tsbSave")
         End Using
         Assert.Equal("交換済み", CStr(Value("SELECT MEMO1 FROM T_EVENT_DATA WHERE EVENT_ID = " & id & " AND STATUS = 1 AND FINISH_DATE IS NOT NULL")))
@@ -40,14 +40,14 @@ Public Class ScheduleTests
         TestDb.Fresh()
         Using f As New FormEditSchedule(EditMode.Insert, Now)
             f.Show()
-            ContactTests.Ctl(Of Button)(f, "btnMultiDate").PerformClick()
-            Dim msc As MultiSelectableCalendar = ContactTests.Ctl(Of MultiSelectableCalendar)(f, "msc")
+            Ctl(Of Button)(f, "btnMultiDate").PerformClick()
+            Dim msc As MultiSelectableCalendar = Ctl(Of MultiSelectableCalendar)(f, "msc")
             msc.SelectedDates.Clear()
             msc.SelectedDates.AddRange({#5/7/2024#, #5/21/2024#})
-            ContactTests.Ctl(Of ComboBox)(f, "cmbTargetHourMulti").Text = "10"
-            ContactTests.Ctl(Of ComboBox)(f, "cmbTargetMinuteMulti").Text = "30"
-            ContactTests.Ctl(Of TextBox)(f, "txtTitle").Text = "定例会議"
-            ContactTests.Ctl(Of RadioButton)(f, "rdoCompleted").Checked = True
+            Ctl(Of ComboBox)(f, "cmbTargetHourMulti").Text = "10"
+            Ctl(Of ComboBox)(f, "cmbTargetMinuteMulti").Text = "30"
+            Ctl(Of TextBox)(f, "txtTitle").Text = "定例会議"
+            Ctl(Of RadioButton)(f, "rdoCompleted").Checked = True
             ContactTests.Click(f, "tsbSave")
             Assert.Equal(DialogResult.OK, f.DialogResult)
         End Using
@@ -58,7 +58,7 @@ Public Class ScheduleTests
         Using f As New FormSchedule(id)
             f.Show()
             Application.DoEvents()
-            Dim ms As MonthlySchedule = ContactTests.Ctl(Of MonthlySchedule)(f, "msMonth")
+            Dim ms As MonthlySchedule = Ctl(Of MonthlySchedule)(f, "msMonth")
             Assert.Equal(#5/1/2024#, ms.TargetMonth)
             Assert.Contains(ms.Days(#5/21/2024#).Items, Function(s) s.Title = "定例会議" AndAlso s.Status)
         End Using

@@ -53,6 +53,10 @@ Public Module TestDb
         Return texts
     End Function
 
+    Public Function Ctl(Of T As Control)(f As Control, name As String) As T
+        Return DirectCast(f.Controls.Find(name, True)(0), T)
+    End Function
+
     Public Sub MakeCurrent(p As String)
         Ini.Basic.DataBasePath = p
         MDBAssist.SetConnectionString(p, "Admin", MySetting.DataBasePassword)
