@@ -1,4 +1,4 @@
-﻿<System.ComponentModel.DefaultEvent("SelectionDayChanged")> _
+<System.ComponentModel.DefaultEvent("SelectionDayChanged")> _
 Partial Public Class MonthlySchedule
     Inherits UserControl
 
