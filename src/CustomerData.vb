@@ -1360,8 +1360,7 @@ Public Class CustomerData
 
 
         ' Slots are filled in row order, not by OFFICIAL_NO. If a customer has only numbers 2 and
-        ' 3, they land in slots 1 and 2. A slot with no row keeps its earlier value, and Memo
-        ' fields are not read.
+        ' 3, they land in slots 1 and 2. A slot with no row keeps its earlier value.
         If ma.Read Then
             Official1Type = ma.Data("OFFICIAL_TYPE_NAME", "")
             Official1Name = ma.Data("OFFICIAL_NAME", "")
@@ -1371,6 +1370,7 @@ Public Class CustomerData
             Official1Company = ma.Data("OFFICIAL_COMPANY_NAME", "")
             Official1Unit = ma.Data("OFFICIAL_UNIT", "")
             Official1Post = ma.Data("OFFICIAL_POST", "")
+            Official1Memo = ma.Data("OFFICIAL_MEMO", "")
         End If
         If ma.Read Then
             Official2Type = ma.Data("OFFICIAL_TYPE_NAME", "")
@@ -1381,6 +1381,7 @@ Public Class CustomerData
             Official2Company = ma.Data("OFFICIAL_COMPANY_NAME", "")
             Official2Unit = ma.Data("OFFICIAL_UNIT", "")
             Official2Post = ma.Data("OFFICIAL_POST", "")
+            Official2Memo = ma.Data("OFFICIAL_MEMO", "")
         End If
         If ma.Read Then
             Official3Type = ma.Data("OFFICIAL_TYPE_NAME", "")
@@ -1391,6 +1392,7 @@ Public Class CustomerData
             Official3Company = ma.Data("OFFICIAL_COMPANY_NAME", "")
             Official3Unit = ma.Data("OFFICIAL_UNIT", "")
             Official3Post = ma.Data("OFFICIAL_POST", "")
+            Official3Memo = ma.Data("OFFICIAL_MEMO", "")
         End If
         Return
 

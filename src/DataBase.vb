@@ -78,15 +78,21 @@ Public Class DataBase
     End Sub
 
     ''' <summary>
-    ''' path のデータベースを現在のデータベースにする
+    ''' path のデータベースを現在のデータベースにする。読めないファイルはメッセージを出し、今のデータベースのまま False を返す
     ''' </summary>
-    Public Shared Sub ChangeDataBase(ByVal path As String)
+    Public Shared Function ChangeDataBase(ByVal path As String) As Boolean
+        Dim msg As String = ""
+        If Not ComUpdate.CheckDataBaseNormalization(path, msg) Then
+            MsgBox(msg, MsgBoxStyle.Exclamation)
+            Return False
+        End If
         Ini.Basic.DataBasePath = path
         Ini.Save()
         MDBAssist.SetConnectionString(path, "Admin", MySetting.DataBasePassword)
         MySetting.AddHistory(path)
         ComUpdate.UpdateDataBase()
-    End Sub
+        Return True
+    End Function
 
     ''' <summary>
     ''' データの参照

@@ -211,7 +211,6 @@ Partial Class DialogInsertCustomerFromSales
         '
         'btnSave
         '
-        Me.btnSave.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnSave.Location = New System.Drawing.Point(116, 230)
         Me.btnSave.Name = "btnSave"
         Me.btnSave.Size = New System.Drawing.Size(80, 30)

@@ -70,8 +70,6 @@ Public Class DialogInsertCustomerFromSales
 	Private Sub _btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 		'妥当性検証
 		If Not CheckInputData() Then
-			' The Save button's DialogResult is Cancel, so without resetting it here a failed
-			' check would still close the dialog as cancelled.
 			Me.DialogResult = Windows.Forms.DialogResult.None
 			Exit Sub
 		End If
@@ -153,8 +151,6 @@ Public Class DialogInsertCustomerFromSales
 
 		End Using
 
-		' Set OK explicitly, because the Save button itself would otherwise close the dialog with
-		' Cancel.
 		Me.DialogResult = Windows.Forms.DialogResult.OK
 		Me.Close()
 	End Sub

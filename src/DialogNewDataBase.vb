@@ -47,7 +47,7 @@ Public Class DialogNewDataBase
                 MsgBox("指定されたデータベースが見つかりません。", MsgBoxStyle.Exclamation, Me.Text)
                 Return
             End If
-            DataBase.ChangeDataBase(path)
+            If Not DataBase.ChangeDataBase(path) Then Return
         Catch ex As IO.IOException
             MsgBox("ファイルにアクセスできません。" & vbLf & vbLf & ex.Message, MsgBoxStyle.Exclamation, Me.Text)
             Return

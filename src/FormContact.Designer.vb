@@ -29,7 +29,7 @@ Partial Class FormContact
         Me.pnlMain = New TelreLin.PanelEx
         Me.pnlDetail = New TelreLin.PanelEx
         Me.Panel2 = New System.Windows.Forms.Panel
-        Me.wb = New System.Windows.Forms.WebBrowser
+        Me.wb = New SafeWebBrowser()
         Me.ucAttachment = New TelreLin.ucAttachment
         Me.Label9 = New System.Windows.Forms.Label
         Me.dgv = New TelreLin.DataGridViewMouseDownEx

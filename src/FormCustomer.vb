@@ -188,10 +188,11 @@ Public Partial Class FormCustomer
         End If
 
         ' Command-line arguments replace the first automatic search, because RunCommand does its
-        ' own reset and search. The list is cleared so the commands run only once.
+        ' own reset and search. The list is cleared before they run so that they run only once.
         If 0 < CommanLine.Count Then
-            RunCommand(CommanLine.ToArray)
+            Dim commands() As String = CommanLine.ToArray
             CommanLine.Clear()
+            RunCommand(commands)
             GC.Collect()
         Else
             usccCondition.SearchButton.PerformClick()
@@ -642,10 +643,10 @@ Public Partial Class FormCustomer
 
                 click = (dgv.SortedColumn Is Nothing OrElse dgv.SortedColumn.Index <> col.Index)
 
-                If dgv.SortOrder <> Windows.Forms.SortOrder.Ascending AndAlso aryViewString(1).Equals("ASC") Then
+                If aryViewString(1).Equals("ASC") Then
                     dgv.Sort(col, System.ComponentModel.ListSortDirection.Ascending)
                     Exit Sub
-                ElseIf dgv.SortOrder <> Windows.Forms.SortOrder.Descending AndAlso aryViewString(1).Equals("DESC") Then
+                ElseIf aryViewString(1).Equals("DESC") Then
                     dgv.Sort(col, System.ComponentModel.ListSortDirection.Descending)
                     Exit Sub
                 End If
@@ -1378,8 +1379,8 @@ Public Partial Class FormCustomer
                     MySetting.Utf8Encoding)
 
             ' The reply "license=ok" becomes "ok" and clears the stored code. Any other text that
-            ' is not empty is shown to the user as it is. An empty reply is reported as a
-            ' connection failure.
+            ' is not empty is shown to the user as it is and the code stays. An empty reply is
+            ' reported as a connection failure.
             res = res.Replace("license=", "")
 
             If res.Equals("ok") Then
@@ -1387,6 +1388,7 @@ Public Partial Class FormCustomer
                 Ini.HiddenSave()
             ElseIf Not String.IsNullOrEmpty(res) Then
                 MsgBox(res, MsgBoxStyle.Information, MSG_TITLE)
+                Exit Sub
             Else
                 msg = "ライセンスの解除に失敗しました。{0}インターネットにつながっていない可能性があります。"
                 msg = String.Format(msg, vbLf)
@@ -1567,7 +1569,7 @@ Public Partial Class FormCustomer
             Exit Sub
         End If
 
-        DataBase.ChangeDataBase(path)
+        If Not DataBase.ChangeDataBase(path) Then Exit Sub
         Relogin()
     End Sub
 

@@ -126,6 +126,8 @@ Public Class FormEditCustomer
 
     Private Sub tc_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tc.SelectedIndexChanged
         setRecordButtons()
+        ' サマリーは表示中の分類だけを検索するので、タブが表示されてから読み込む
+        If SelectedTabIndex = CustomerTabIndex.Summary AndAlso mode <> EditMode.Insert Then ucSummary.Reload()
     End Sub
 
     Private Sub FormEditCustomer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -135,6 +137,7 @@ Public Class FormEditCustomer
 
     Private Sub FormEditCustomer_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If SelectedTabIndex = CustomerTabIndex.Basic AndAlso mode <> EditMode.Delete Then ucBasic.ResetFocus()
+        tc_SelectedIndexChanged(tc, e)
     End Sub
 
     Private Sub tsbFunction_Click(ByVal sender As Object, ByVal e As System.EventArgs) _

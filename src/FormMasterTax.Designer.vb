@@ -141,6 +141,7 @@ Partial Class FormMasterTax
         'nudValue
         '
         Me.nudValue.Location = New System.Drawing.Point(184, 10)
+        Me.nudValue.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.nudValue.Name = "nudValue"
         Me.nudValue.Size = New System.Drawing.Size(50, 19)
         Me.nudValue.TabIndex = 1

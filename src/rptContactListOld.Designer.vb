@@ -202,6 +202,7 @@ Partial Public Class rptContactListOld
         '
         'txtSDate
         '
+        Me.txtSDate.CanGrow = True
         Me.txtSDate.DataField = "SDate"
         Me.txtSDate.Height = 0.22!
         Me.txtSDate.Left = 0.03!

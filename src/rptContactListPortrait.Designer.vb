@@ -190,18 +190,18 @@ Partial Public Class rptContactListPortrait
         Me.txtSDate.Style = ""
         Me.txtSDate.Text = ""
         Me.txtSDate.Top = 0.03!
-        Me.txtSDate.Width = 1.34!
+        Me.txtSDate.Width = 1.44!
         '
         'txtCustomerCode
         '
         Me.txtCustomerCode.DataField = "CustomerCode"
         Me.txtCustomerCode.Height = 0.2!
-        Me.txtCustomerCode.Left = 1.43!
+        Me.txtCustomerCode.Left = 1.53!
         Me.txtCustomerCode.Name = "txtCustomerCode"
         Me.txtCustomerCode.Style = ""
         Me.txtCustomerCode.Text = ""
         Me.txtCustomerCode.Top = 0.03!
-        Me.txtCustomerCode.Width = 0.74!
+        Me.txtCustomerCode.Width = 0.64!
         '
         'txtCustomerName
         '

@@ -34,7 +34,7 @@ Partial Class ucCustomerContact
         Me.Label28 = New System.Windows.Forms.Label()
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.Panel1 = New System.Windows.Forms.Panel()
-        Me.wb = New System.Windows.Forms.WebBrowser()
+        Me.wb = New SafeWebBrowser()
         Me.uaAttachment = New TelreLin.ucAttachment()
         Me.Label32 = New System.Windows.Forms.Label()
         Me.dgv = New TelreLin.DataGridViewMouseDownEx()

@@ -16,7 +16,7 @@ Public Class CustomerTests
         End Using
     End Function
 
-    Private Shared Sub AddCustomer(id As Long, name As String, kana As String, tel1 As String, tel2 As String)
+    Friend Shared Sub AddCustomer(id As Long, name As String, kana As String, tel1 As String, tel2 As String)
         Using ma As New MDBAssist(MDBAssist.OpenMode.Write)
             ma.InsertData("M_CUSTOMER", New Dictionary(Of String, Object) From {{"CUSTOMER_ID", id}, {"CUSTOMER_TYPE", 0}, {"CUSTOMER_CODE", "C" & id},
                 {"CUSTOMER_NAME", name}, {"CUSTOMER_KANA", kana}, {"TEL1", tel1}, {"TEL2", tel2}, {"ENABLED", 1}}, True, False)
@@ -100,6 +100,36 @@ Public Class CustomerTests
         For Each table As String In {"M_CUSTOMER", "M_CUSTOMER_DETAIL", "M_CUSTOMER_OTHER", "T_CONTACT_HEAD"}
             Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM " & table & " WHERE CUSTOMER_ID = 1")))
         Next
+    End Sub
+
+    <Fact>
+    Public Sub SummaryListsTheContactWhenItsTabIsShown()
+        TestDb.Fresh()
+        Using f As New FormEditCustomer(EditMode.Update, 1) With {.SelectedTabIndex = CustomerTabIndex.Summary}
+            f.Show()
+            Application.DoEvents()
+            Assert.Equal("全 1 件", Ctl(Of Label)(f, "lblAllCount").Text)
+        End Using
+        Using f As New FormEditCustomer(EditMode.Update, 1)
+            f.Show()
+            Application.DoEvents()
+            f.SelectedTabIndex = CustomerTabIndex.Summary
+            Assert.Equal("全 1 件", Ctl(Of Label)(f, "lblAllCount").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LinkedFilesAndFolderAreListedWithIconsAndStoredAsXml()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(dir, "フォルダ"))
+        File.WriteAllText(Path.Combine(dir, "a.txt"), "a")
+        Using lv As New ListView(), ils As New ImageList(), ill As New ImageList()
+            Utility.Attachment.SetItemToListView({Path.Combine(dir, "a.txt"), Path.Combine(dir, "フォルダ")}, lv, ils, ill, False, Nothing)
+            Assert.Equal(2, ils.Images.Count)
+            Assert.Equal(2, ill.Images.Count)
+            Dim fis = Utility.Attachment.GetFIleInfos(Utility.Attachment.GetXMLFromListView(lv))
+            Assert.Equal({"a.txt", "フォルダ"}, fis.Select(Function(fi) fi.FileName))
+        End Using
     End Sub
 
     <Fact>

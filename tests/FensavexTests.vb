@@ -45,6 +45,21 @@ Public Class FensavexTests
   End Sub
 
   <Fact>
+  Public Sub LockFileHoldsThisComputersEntryWhileConnected()
+    Dim ldb = IO.Path.ChangeExtension(NewDb(), ".ldb")
+    Dim entry = IO.File.ReadAllBytes(ldb)
+    Assert.Equal(Environment.MachineName & "|Admin", Text.Encoding.ASCII.GetString(entry, 0, 32).TrimEnd(ChrW(0)) & "|" & Text.Encoding.ASCII.GetString(entry, 32, 32).TrimEnd(ChrW(0)))
+    ' Another computer's entry stays when this one connects elsewhere; the file goes with the last entry.
+    Dim other = Text.Encoding.ASCII.GetBytes("OTHERPC".PadRight(64, ChrW(0)))
+    IO.File.WriteAllBytes(ldb, other.Concat(entry).ToArray())
+    NewDb()
+    Assert.Equal(other, IO.File.ReadAllBytes(ldb))
+    Dim second = IO.Path.ChangeExtension(NewDb(), ".ldb")
+    NewDb()
+    Assert.False(IO.File.Exists(second))
+  End Sub
+
+  <Fact>
   Public Sub DisposeWithoutCommitDiscards()
     NewDb()
     Using ma As New MDBAssist(MDBAssist.OpenMode.Write)

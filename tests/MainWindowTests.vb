@@ -77,8 +77,32 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub RememberedSortOrdersTheRowsAfterEachSearch()
+        TestDb.Fresh()
+        CustomerTests.AddCustomer(101, "ア", "ｱ", "", "")
+        CustomerTests.AddCustomer(102, "ワ", "ﾜ", "", "")
+        Using ma As New MDBAssist(MDBAssist.OpenMode.Write)
+            ma.UpdateData("M_SYSTEM", New Dictionary(Of String, Object) From {{"LAST_SORT", "CustomerKana,ASC"}}, "", True, False)
+            ma.Commit()
+        End Using
+        Dim f As FormCustomer = ShownMainWindow()
+        Dim names = Function() Grid(f).Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("column2").Value)).ToArray()
+        Assert.Equal({"ア", "テスト顧客", "ワ"}, names())
+        ' Sorted by its header, as a click does, then searched again.
+        Grid(f).Sort(Grid(f).Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DataPropertyName = "CustomerKana"), ComponentModel.ListSortDirection.Descending)
+        Ctl(Of ucSearchCustomerCondition)(f, "usccCondition").SearchButton.PerformClick()
+        Assert.Equal({"ワ", "テスト顧客", "ア"}, names())
+        f.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub ExportWritesTheSelectedRowsAsShiftJis()
         TestDb.Fresh()
+        Using ma As New MDBAssist(MDBAssist.OpenMode.Write)
+            ma.InsertData("M_CUSTOMER_OFFICIAL", New Dictionary(Of String, Object) From {{"CUSTOMER_ID", 1}, {"OFFICIAL_ID", 1}, {"OFFICIAL_NO", 1},
+                {"OFFICIAL_NAME", "関係者A"}, {"OFFICIAL_MEMO", "関係者Aの備考"}}, True, False)
+            ma.Commit()
+        End Using
         Dim f As FormCustomer = ShownMainWindow()
         Dim dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
@@ -90,6 +114,7 @@ Public Class MainWindowTests
         Dim lines As String() = File.ReadAllLines(Path.Combine(dir, "顧客抽出データ.csv"), MySetting.ShiftJisEncoding)
         Assert.Equal(2, lines.Length)
         Assert.Contains("テスト顧客", lines(1))
+        Assert.Contains("関係者Aの備考", lines(1))
         f.Dispose()
     End Sub
 

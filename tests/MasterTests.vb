@@ -155,6 +155,24 @@ Public Class MasterTests
     End Sub
 
     <Fact>
+    Public Sub FileThatIsNotADataBaseIsRefusedAndTheCurrentOneStays()
+        Dim current As String = TestDb.Fresh()
+        Dim p As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".mdb")
+        File.WriteAllText(p, "not a database")
+        Using f As New DialogNewDataBase()
+            f.Show()
+            Ctl(Of RadioButton)(f, "rdoOpen").Checked = True
+            Ctl(Of TextBox)(f, "txtPath").Text = p
+            Dim texts As List(Of String) = TestDb.Answering(DialogResult.OK, Sub() Click(f, "btnOK"))
+            Assert.StartsWith("データベースのバージョン情報が読み取れません。", texts.Single())
+            Assert.NotEqual(DialogResult.OK, f.DialogResult)
+        End Using
+        Assert.Equal(current, Ini.Basic.DataBasePath)
+        Assert.DoesNotContain(p, MySetting.GetHistories())
+        Assert.Equal(1, ImportTests.Count("SELECT COUNT(*) FROM M_CUSTOMER"))
+    End Sub
+
+    <Fact>
     Public Sub SalesPasswordRefusesAWrongEntryAndGrantsAdminOnTheRightOne()
         TestDb.Fresh()
         Using ma As New MDBAssist(MDBAssist.OpenMode.ReadWrite)

@@ -72,6 +72,31 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub NewCustomerDialogStaysOpenAfterItsWarningAndThenMakesTheCustomer()
+        TestDb.Fresh()
+        Using dlg As New DialogInsertCustomerFromSales("")
+            Dim texts As List(Of String) = Nothing
+            ' The first tick saves with no name and is warned; a message for the dialog's own loop follows, as a mouse's would.
+            Using t As New Timer With {.Interval = 100}
+                AddHandler t.Tick, Sub()
+                                       If texts Is Nothing Then
+                                           texts = TestDb.Answering(DialogResult.OK, Sub() Ctl(Of Button)(dlg, "btnSave").PerformClick())
+                                           dlg.BeginInvoke(New MethodInvoker(AddressOf dlg.Refresh))
+                                           Return
+                                       End If
+                                       t.Stop()
+                                       Ctl(Of TextBox)(dlg, "txtCustomerName").Text = "売上から登録"
+                                       Ctl(Of Button)(dlg, "btnSave").PerformClick()
+                                   End Sub
+                t.Start()
+                Assert.Equal(DialogResult.OK, dlg.ShowDialog())
+            End Using
+            Assert.Equal({"顧客名が入力されていません。"}, texts)
+            Assert.Equal("売上から登録", CStr(Scalar("SELECT CUSTOMER_NAME FROM M_CUSTOMER WHERE CUSTOMER_ID = " & dlg.NewCustomerId)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DayAnalysisTotalsTwoSalesOfToday()
         TestDb.Fresh()
         AddProduct("P1", 1080)

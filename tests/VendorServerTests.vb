@@ -73,4 +73,21 @@ Public Class VendorServerTests
         Assert.Equal("", Ini.Basic.LicenseCode)
     End Sub
 
+    <Fact>
+    Public Sub RefusedLicenceReleaseKeepsTheCodeAndTheProgram()
+        TestDb.Fresh()
+        StartServer("1.0.0.0")
+        Ini.Basic.LicenseCode = "ABCD-EFGH-IJKL-MNOP-QRST-UVWX"
+        Ini.HiddenSave()
+        Using f As New FormCustomer()
+            Dim texts As List(Of String) = TestDb.Answering(DialogResult.Yes, Sub() GetType(FormCustomer).GetMethod("releaseLicense", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing))
+            Assert.Equal("ライセンスを解除できません。", texts.Last())
+            Assert.Equal(2, texts.Count)
+        End Using
+        Assert.False(MySetting.ForceExit)
+        Assert.Equal("ABCD-EFGH-IJKL-MNOP-QRST-UVWX", Ini.Basic.LicenseCode)
+        Ini.Basic.LicenseCode = ""
+        File.Delete(MySetting.LicenseFileName)
+    End Sub
+
 End Class

@@ -42,9 +42,15 @@ Public Class Attachment
             If err_file_exist Then
                 icon_list.Add(SystemIcons.Question)
             Else
-                hSuccess = ComFunction.SHGetFileInfo(fi.FilePath, 0, fInfo, System.Runtime.InteropServices.Marshal.SizeOf(fInfo), SHGFI_ICON Or shgfi)
-                Dim getIcon As Icon = _
-                    System.Drawing.Icon.FromHandle(fInfo.hIcon)
+                Dim getIcon As Icon
+                Try
+                    hSuccess = ComFunction.SHGetFileInfo(fi.FilePath, 0, fInfo, System.Runtime.InteropServices.Marshal.SizeOf(fInfo), SHGFI_ICON Or shgfi)
+                    getIcon = _
+                        System.Drawing.Icon.FromHandle(fInfo.hIcon)
+                Catch ex As DllNotFoundException
+                    ' shell32.dll の無い環境では関連付けのアイコン（フォルダは既定のアイコン）
+                    getIcon = If(File.Exists(fi.FilePath), System.Drawing.Icon.ExtractAssociatedIcon(fi.FilePath), SystemIcons.WinLogo)
+                End Try
                 icon_list.Add(getIcon)
             End If
         Next

@@ -54,6 +54,8 @@ Namespace Fensavex.DB
     ''' <summary>Jet's native error for a database file that is not found.</summary>
     Private Const NotFoundError As Integer = -534578963
     Private Shared defaultPath As String
+    Private Shared lockFile As String
+    Private Shared lockEntry() As Byte
 
     Private conn As SqliteConnection
     Private inTran As Boolean
@@ -64,6 +66,7 @@ Namespace Fensavex.DB
     Private schema As New Dictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
 
     Shared Sub New()
+      AddHandler AppDomain.CurrentDomain.ProcessExit, Sub(sender, e) ReleaseLock()
       ' Also when SQLite was first used before this library was loaded (else found by attribute).
       For Each t In {GetType(JetVal), GetType(JetFormat), GetType(JetFormatDate), GetType(JetIsNumeric), GetType(JetIsNull), GetType(JetLeft), GetType(JetRight), GetType(JetLike)}
         SqliteFunction.RegisterFunction(t)
@@ -71,7 +74,35 @@ Namespace Fensavex.DB
     End Sub
 
     Public Shared Sub SetConnectionString(ByVal path As String, ByVal user As String, ByVal password As String)
+      ReleaseLock()
       defaultPath = path
+      If Not IO.File.Exists(path) Then Return
+      ' The Access engine's lock file beside the database: one 64-byte entry per computer that has it
+      ' open, the computer name and then the user name, 32 bytes each, ASCII, zero-padded.
+      lockEntry = New Byte(63) {}
+      Text.Encoding.ASCII.GetBytes(Left(Environment.MachineName, 32)).CopyTo(lockEntry, 0)
+      Text.Encoding.ASCII.GetBytes(Left(user, 32)).CopyTo(lockEntry, 32)
+      lockFile = IO.Path.ChangeExtension(path, ".ldb")
+      Using fs As New IO.FileStream(lockFile, IO.FileMode.Append, IO.FileAccess.Write, IO.FileShare.ReadWrite Or IO.FileShare.Delete)
+        fs.Write(lockEntry, 0, 64)
+      End Using
+    End Sub
+
+    ''' <summary>Takes this computer's entry out of the lock file, and the file away when no entry is left.</summary>
+    Private Shared Sub ReleaseLock()
+      If lockFile Is Nothing OrElse Not IO.File.Exists(lockFile) Then Return
+      Dim entries As New List(Of Byte())
+      Dim buf() As Byte = IO.File.ReadAllBytes(lockFile)
+      For i As Integer = 0 To buf.Length - 64 Step 64
+        entries.Add(buf.Skip(i).Take(64).ToArray())
+      Next
+      entries.Remove(entries.FirstOrDefault(Function(en) en.SequenceEqual(lockEntry)))
+      If entries.Count = 0 Then
+        IO.File.Delete(lockFile)
+      Else
+        IO.File.WriteAllBytes(lockFile, entries.SelectMany(Function(en) en).ToArray())
+      End If
+      lockFile = Nothing
     End Sub
 
     Public Sub New()
