@@ -62,7 +62,7 @@ Public Class BaseForm
         Try
             Dim ExePath = Application.ExecutablePath
             If System.IO.File.Exists(ExePath) Then
-                Icon = System.Drawing.Icon.ExtractAssociatedIcon(Application.ExecutablePath)
+                Icon = ApplicationIcon
             End If
         Catch
         End Try
@@ -176,11 +176,11 @@ Public Class BaseForm
                 Me.Size = .NormalSize
                 Select Case StartPosition
                     Case Windows.Forms.FormStartPosition.CenterParent
-                        ' This offsets by the full size difference, not half. With owner Left 100
-                        ' and Width 800 and this form 600 wide, Left becomes 300, which lines up
-                        ' the right edges.
-                        Me.Left = Me.Owner.Left + (Me.Owner.Width - Me.Width)
-                        Me.Top = Me.Owner.Top + (Me.Owner.Height - Me.Height)
+                        ' This offsets by half the size difference. With owner Left 100 and
+                        ' Width 800 and this form 600 wide, Left becomes 200, which centres it
+                        ' on the owner.
+                        Me.Left = Me.Owner.Left + (Me.Owner.Width - Me.Width) \ 2
+                        Me.Top = Me.Owner.Top + (Me.Owner.Height - Me.Height) \ 2
                     Case Else
                 End Select
                 Me.WindowState = .WindowState
