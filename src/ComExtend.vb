@@ -101,11 +101,12 @@ Module ComExtend
     ''' <returns></returns>
     ''' <remarks></remarks>
     Function SubStringByte(ByVal str As String, ByVal start_index As Integer, ByVal byte_length As Integer) As String
-        ' Takes characters from the front until one more would pass byte_length, so a double-byte
+        ' Takes characters from start_index until one more would pass byte_length, so a double-byte
         ' character is never split. For example, "あい" with byte_length 3 gives "あ" (2 bytes). Null
         ' or empty input returns "".
         Dim strPart As String = ""
         Dim res As String = ""
+        If Not String.IsNullOrEmpty(str) Then str = str.Substring(start_index)
         While ByteCount(strPart) < byte_length AndAlso Not String.IsNullOrEmpty(str)
             res = strPart
             strPart &= str.Substring(0, 1)
@@ -140,7 +141,7 @@ Module ComExtend
     ''' <returns>[str]の中の[word]個数</returns>
     ''' <remarks></remarks>
     Public Function Count(ByVal str As String, ByVal word As String) As Integer
-        Dim str_split() As String = str.Split(CChar(word))
+        Dim str_split() As String = str.Split(New String() {word}, StringSplitOptions.None)
         Return str_split.Length - 1
     End Function
 
