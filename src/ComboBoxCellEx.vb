@@ -23,16 +23,15 @@ Public Class ComboBoxCellEx
         ctl1 = CType(DataGridView.EditingControl, ComboBoxEditingControlEx)
         If ctl1 IsNot Nothing Then
             If Value Is Nothing Then
-                ctl1.Text = "@@@"
+                ctl1.Text = ""
             Else
-                ctl1.Text = "@@@"
+                ctl1.Text = Value.ToString()
             End If
 
             Dim column As ComboBoxColumnEx = DirectCast(OwningColumn, ComboBoxColumnEx)
 
             If column IsNot Nothing Then
                 ctl1.DropDownStyle = column.DropDownStyle
-                ctl1.SelectedValue = Me.Value
                 ' Zero or negative widths leave the drop-down width as it is.
                 If 0 < column.DropDownWidth Then
                     ctl1.DropDownWidth = column.DropDownWidth
@@ -45,11 +44,13 @@ Public Class ComboBoxCellEx
                 Else
                     ' The editing control is reused across cells, so old items are cleared before
                     ' adding this column's items.
+                    ctl1.DataSource = Nothing
                     ctl1.Items.Clear()
                     If column.Items IsNot Nothing Then
                         ctl1.Items.AddRange(column.Items)
                     End If
                 End If
+                ctl1.SelectedValue = Me.Value
             End If
         End If
 
