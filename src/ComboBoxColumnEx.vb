@@ -99,7 +99,7 @@ Public Class ComboBoxColumnEx
         Set(ByVal value As DataGridViewCell)
 
             ' Nothing passes this check and is handed to the base class.
-            If value IsNot Nothing AndAlso Not value.[GetType]().IsAssignableFrom(GetType(ComboBoxCellEx)) Then
+            If value IsNot Nothing AndAlso Not GetType(ComboBoxCellEx).IsAssignableFrom(value.[GetType]()) Then
                 Throw New InvalidCastException("Must be a ComboBoxCellEx")
             End If
             MyBase.CellTemplate = value
