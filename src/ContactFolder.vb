@@ -123,8 +123,6 @@ Public Class ContactFolder
         "   ( CONTACT_FOLDER_ID = -1" & vbLf & _
         "     OR CONTACT_FOLDER_ID IS NULL)" & vbLf & _
         "   AND {0}" & vbLf & _
-        " GROUP BY" & vbLf & _
-        "   CONTACT_FOLDER_ID" & vbLf & _
         " "
         Dim sqls() As String = {sql_normal, sql_corresponding, sql_styture}
         Return sqls
@@ -370,8 +368,6 @@ Public Class ContactFolder
                 "   ( CONTACT_FOLDER_ID = -1" & vbLf & _
                 "     OR CONTACT_FOLDER_ID IS NULL)" & vbLf & _
                 "   AND {0}" & vbLf & _
-                " GROUP BY" & vbLf & _
-                "   CONTACT_FOLDER_ID" & vbLf & _
                 " "
             Case 2
                 sql = _
