@@ -175,6 +175,7 @@ Public Class CustomerDataSales
     Cover_Print = ma("COVER_PRINT", 0)
     Cover_ZipCode = ma("COVER_ZIPCODE", "")
     Cover_PrefId = ma("COVER_PREF", -1)
+    Cover_Pref = Prefectural.ToName(Cover_PrefId)
     Cover_Address1 = ma("COVER_ADDRESS1", "")
     Cover_Address2 = ma("COVER_ADDRESS2", "")
     Cover_CompanyName = ma("COVER_COMPANY_NAME", "")
