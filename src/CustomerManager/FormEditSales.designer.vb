@@ -511,7 +511,7 @@ Partial Class FormEditSales
         Me.tsbSearchProduct.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tsbSearchProduct.Name = "tsbSearchProduct"
         Me.tsbSearchProduct.Size = New System.Drawing.Size(94, 29)
-        Me.tsbSearchProduct.Text = "商品検索(&S)"
+        Me.tsbSearchProduct.Text = "商品検索(&F)"
         '
         'tsbClear
         '
