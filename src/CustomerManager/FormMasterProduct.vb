@@ -120,6 +120,7 @@ Public Class FormMasterProduct
                 Me.ProductCode = ma("PRODUCT_CODE", "")
                 Me.ProductName = ma("PRODUCT_NAME", "")
                 Me.ProductKana = ma("PRODUCT_KANA", "")
+                Me.ProductGroupId = ma("PRODUCT_GROUP_ID", -1)
                 Me.Price = ma("PRICE", 0)
                 Me.Biko = ma("BIKO", "")
             End While
@@ -318,6 +319,7 @@ Public Class FormMasterProduct
 
     Private Sub btnFunciton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbInsert.Click, tsbUpdate.Click, tsbDelete.Click, tsbExit.Click, tsbMaster.Click
         Dim selID As Long = -1
+        Dim editPd As ProductData = Nothing
         Dim selectedCount As Integer = dgv.SelectedRows.Count
 
         Dim drOpen As DialogResult = Windows.Forms.DialogResult.Cancel
@@ -326,13 +328,15 @@ Public Class FormMasterProduct
 
         Select Case True
             Case sender Is tsbInsert
-                frm = New FormEditMasterProduct(EditMode.Insert, New ProductData)
+                editPd = New ProductData
+                frm = New FormEditMasterProduct(EditMode.Insert, editPd)
 
             Case sender Is tsbUpdate
                 If selectedCount <= 0 Then
                     Return
                 ElseIf selectedCount = 1 Then
                     Dim pd As ProductData = CType(dgv.SelectedRows(0).DataBoundItem, ProductData)
+                    editPd = pd
                     frm = New FormEditMasterProduct(EditMode.Update, pd)
                 Else
                     Dim lpd As IEnumerable(Of ProductData) = getSelectedProductData()
@@ -375,9 +379,13 @@ Public Class FormMasterProduct
         End If
 
         If drOpen = Windows.Forms.DialogResult.OK Then
+            If editPd IsNot Nothing Then
+                selID = editPd.ProductId
+            End If
             btnSearch.PerformClick()
             For Each row As DataGridViewRow In dgv.Rows
                 If selID = row.Cells(colProductId.Index).Value Then
+                    dgv.ClearSelection()
                     row.Selected = True
                     Return
                 End If
