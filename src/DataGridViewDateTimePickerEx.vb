@@ -132,11 +132,11 @@ Public Class DataGridViewDateTimePickerEditingControl
     End Sub
 
     ''' <summary>
-    ''' Only the short date is handed back, so the time of day and the custom Format are lost when
-    ''' the grid parses it into the cell's DateTime value.
+    ''' The date and time of day are handed back, so the time is kept when the grid parses it into
+    ''' the cell's DateTime value; the custom Format is not applied here.
     ''' </summary>
     Public Function GetEditingControlFormattedValue(ByVal context As DataGridViewDataErrorContexts) As Object Implements IDataGridViewEditingControl.GetEditingControlFormattedValue
-        Return Me.Value.ToShortDateString()
+        Return Me.Value.ToString()
     End Function
 
     Public Property EditingControlFormattedValue() As Object Implements IDataGridViewEditingControl.EditingControlFormattedValue
