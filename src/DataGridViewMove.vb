@@ -39,8 +39,8 @@ Public Class DataGridViewMove
     System.Security.Permissions.SecurityAction.LinkDemand, Window:=System.Security.Permissions.UIPermissionWindow.AllWindows)> _
     Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
         ' Enter can reach the grid through either key path, so both overrides handle it the same
-        ' way. CurrentCell must not be Nothing.
-        If Movable AndAlso ((keyData And Keys.KeyCode) = Keys.[Return]) Then
+        ' way. Without a current cell, Enter gets the default handling.
+        If Movable AndAlso CurrentCell IsNot Nothing AndAlso ((keyData And Keys.KeyCode) = Keys.[Return]) Then
 
             ' The position is captured before the move, so EnterKeyDown reports the cell that was
             ' left.
@@ -58,7 +58,7 @@ Public Class DataGridViewMove
     <System.Security.Permissions.SecurityPermission( _
     System.Security.Permissions.SecurityAction.LinkDemand, Flags:=System.Security.Permissions.SecurityPermissionFlag.UnmanagedCode)> _
     Protected Overloads Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
-        If Movable AndAlso (e.KeyCode = Keys.[Return]) Then
+        If Movable AndAlso CurrentCell IsNot Nothing AndAlso (e.KeyCode = Keys.[Return]) Then
             e.Handled = True
             Dim x As Integer = CurrentCell.ColumnIndex
             Dim y As Integer = CurrentCell.RowIndex
