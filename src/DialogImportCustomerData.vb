@@ -468,8 +468,8 @@ Public Class DialogImportCustomerData
         cellNum += 1
         val = cells(cellNum)
         val = Me.ToNarrow(val)
-        ' The narrowed copy is used only for validation, and the cell keeps its text.
-        ' SaveCustomerData tests the date again with IsDate.
+        ' The narrowed text is kept, because SaveCustomerData tests the date again with IsDate.
+        cells(cellNum) = val
         If Not Me.IsDateValue(val, count, "誕生日") Then
             Return False
         End If
@@ -623,11 +623,13 @@ Public Class DialogImportCustomerData
         '電話番号(勤務先)
         cellNum += 1
         val = cells(cellNum)
+        val = Me.ToNarrow(val)
         cells(cellNum) = StringLengthCharAdjust(val, 30, "0123456789()-+", cutCount)
 
         '郵便番号(勤務先)
         cellNum += 1
         val = cells(cellNum)
+        val = Me.ToNarrow(val)
         cells(cellNum) = StringLengthCharAdjust(val, 8, "0123456789-", cutCount)
 
         '都道府県(勤務先)
@@ -653,6 +655,7 @@ Public Class DialogImportCustomerData
         cellNum += 1
         val = cells(cellNum)
         val = Me.ToNarrow(val)
+        cells(cellNum) = val
         If Not Me.IsDateValue(val, count, SpecialItem.Day1) Then
             Return False
         End If
@@ -661,6 +664,7 @@ Public Class DialogImportCustomerData
         cellNum += 1
         val = cells(cellNum)
         val = Me.ToNarrow(val)
+        cells(cellNum) = val
         If Not Me.IsDateValue(val, count, SpecialItem.Day2) Then
             Return False
         End If
@@ -669,6 +673,7 @@ Public Class DialogImportCustomerData
         cellNum += 1
         val = cells(cellNum)
         val = Me.ToNarrow(val)
+        cells(cellNum) = val
         If Not Me.IsDateValue(val, count, SpecialItem.Day3) Then
             Return False
         End If
