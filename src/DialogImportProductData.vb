@@ -216,7 +216,7 @@ Public Class DialogImportProductData
                     whereData.Item("@wh_GROUP_NAME") = data.ProductGroup
                     groupId = db.ExecuteScalar("SELECT GROUP_ID FROM M_PRODUCT_GROUP WHERE GROUP_NAME = @wh_GROUP_NAME", whereData, Nothing)
                     If groupId Is Nothing Then
-                        message = String.Format("{0}行目の商品グループにマスターに存在しない名称が指定されています。" + vbLf + vbLf + "商品グループ：", cnt)
+                        message = String.Format("{0}行目の商品グループにマスターに存在しない名称が指定されています。" + vbLf + vbLf + "商品グループ：{1}", cnt, data.ProductGroup)
                         MsgBox(message, MsgBoxStyle.Exclamation, Me.Text)
                         Return -1
                     End If
