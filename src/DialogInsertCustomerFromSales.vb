@@ -85,8 +85,9 @@ Public Class DialogInsertCustomerFromSales
 			' Passing -1 lets the NewCodeType setting choose how the latest code is found. An
 			' empty table yields "0000", so the first code becomes "0001".
 			Dim serial As String = Me.GetMaxCode(ma, -1)
-			' The fetched code must be numeric, or CLng raises an error.
-			maxNum = CLng(serial) + 1
+			' A fetched code that is not numeric starts the numbering from 1.
+			If Not Long.TryParse(serial, maxNum) Then maxNum = 0
+			maxNum += 1
 			serialNumber = maxNum
 
 			'顧客コードの重複を避けるための再採番
