@@ -446,9 +446,9 @@ Public Class DialogSearchCustomerCondition
         ' 売上回数（上）
         ltbSalesCountE.Text = ltbSalesCountE.Text.Trim()
         If IsNumeric(ltbSalesCountE.Text) Then
-            ' A positive upper bound excludes NULL counts. Zero or less keeps customers without
+            ' A negative upper bound excludes NULL counts. Zero or more keeps customers without
             ' sales, so an upper bound of 0 finds only customers with no sales, or a count of 0.
-            If IsNumeric(ltbSalesCountE.Text) AndAlso 0 < CLng(ltbSalesCountE.Text) Then
+            If IsNumeric(ltbSalesCountE.Text) AndAlso CLng(ltbSalesCountE.Text) < 0 Then
                 Sql = "TS.CNT <= @wh_SALES_COUNT_E"
             Else
                 Sql = "(TS.CNT IS NULL OR TS.CNT <= @wh_SALES_COUNT_E)"
