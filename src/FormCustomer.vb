@@ -1516,6 +1516,9 @@ Public Partial Class FormCustomer
                 dgv.Rows(0).Selected = True
                 tsbUpdate.PerformClick()
             End If
+        Else
+            usccCondition.SearchButton.PerformClick()
+            GetNavi()
         End If
 
         '単独コマンド
