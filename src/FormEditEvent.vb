@@ -59,7 +59,7 @@ Public Class FormEditEvent
         Else
             Me.tantouId = String.Format("<{0}>", User.Current.Id)    ' 自身をデフォルトとする
         End If
-        Me.txtTantouNames.Text = "全員"
+        Me.txtTantouNames.Text = If(User.Current.IsAdmin, "全員", String.Join(", ", DataBase.Master.GetTantouNames(Me.tantouId)))
 
         Me.SetRepeatModeComboBox()
 
@@ -601,7 +601,9 @@ Public Class FormEditEvent
             ' -1 when unchecked, which LoadEventData reads back through its 0 < callRange test.
             updateData("CALL_RANGE") = If(Me.chkUseCallRange.Checked = False, -1, Me.nudCallRange.Value)
             updateData("REPEAT_MODE") = CInt(rMode)
-            updateData("LST_ADD_DATE") = nowd
+            If mode = EditMode.Insert Then
+                updateData("LST_ADD_DATE") = nowd
+            End If
             updateData("LST_UPD_DATE") = nowd
 
             Select Case rMode
@@ -786,6 +788,9 @@ Public Class FormEditEvent
                             ' year would also pass the end date. Skipping to the next year leaves
                             ' targetDay past the end, and the While then stops.
                             GoTo LoopEndPoint
+                        End If
+                        If targetDay < startDate Then
+                            Continue For
                         End If
                         buff = CStr(row.Cells(1).Value)
 
