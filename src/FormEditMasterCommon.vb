@@ -217,11 +217,11 @@ Public Class FormEditMasterCommon
     If IsNumeric(str_code) Then
       ' Ten nines matches the 10-character MaxLength of txtCode. If the fetched value is not
       ' numeric or not below this bound, new_code stays empty and the user must type a code.
-      If (CInt(str_code) < 9999999999) Then
+      If (CLng(str_code) < 9999999999) Then
         ' The format string has one "0" per digit of the fetched code, so width and leading zeros
         ' are kept: "0099" gives format "0000" and becomes "0100", and "9" becomes "10". The
         ' format sets only a minimum width, so "9999" becomes "10000".
-        new_code = (CInt(str_code) + 1).ToString("0".PadLeft(str_code.Length, "0"c))
+        new_code = (CLng(str_code) + 1).ToString("0".PadLeft(str_code.Length, "0"c))
       End If
     End If
     ' 表示
