@@ -11,6 +11,7 @@ Public Class FormEditOfficial
     Private targetCustomerId As Long = -1  ' 対象得意先ID
     Private targetOfficialId As Long = -1  ' 既存：更新対象ID，新規：-1
     Private thisEditMode As EditMode = EditMode.Insert
+    Private isCompleted As Boolean = False  ' 保存・削除が完了したか
 
     '----------------------------------------------------------
     ' publicプロパティ
@@ -93,6 +94,9 @@ Public Class FormEditOfficial
             Case EditMode.Delete
                 DeleteData()
         End Select
+        If isCompleted = False Then
+            Exit Sub
+        End If
         ' Cleared before Close so that the form is not treated as having unsaved edits on the way
         ' out.
         IsChanged = False
@@ -273,6 +277,7 @@ Public Class FormEditOfficial
             dba.Commit()
         End Using
         SystemSounds.Asterisk.Play()
+        isCompleted = True
 
     End Sub
 
@@ -301,6 +306,7 @@ Public Class FormEditOfficial
                 dba.Commit()
             End Using
             MsgBox("削除しました。", MsgBoxStyle.Information, Text)
+            isCompleted = True
         End If
     End Sub
 
