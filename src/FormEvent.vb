@@ -747,6 +747,10 @@ Public Class FormEvent
     Me.txtEvent2SDate.Text = ""
     Me.txtEvent2Title.Text = ""
     Me.txtEvent2Detail.Text = ""
+    Me.txtEvent2Memo.Text = ""
+    Me.txtEvent2FinishDate.Text = ""
+    Me.txtEvent2WriterName.Text = ""
+    Me.txtEvent2TantouNames.Text = ""
     Me.tsbMove.Enabled = False
 
     If Me.dgvEvent2.SelectedRows.Count <= 0 Then
