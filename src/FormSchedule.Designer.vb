@@ -224,7 +224,7 @@ Partial Class FormSchedule
         Me.tsbUpdate.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tsbUpdate.Name = "tsbUpdate"
         Me.tsbUpdate.Size = New System.Drawing.Size(71, 27)
-        Me.tsbUpdate.Text = "修正(&D)"
+        Me.tsbUpdate.Text = "修正(&E)"
         '
         'tsbDelete
         '
