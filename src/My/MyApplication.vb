@@ -293,9 +293,9 @@ Namespace My
                 While 7 < ar.Count
                     Try
                         System.IO.File.Delete(ar(0))
-                        ar.RemoveAt(0)
                     Catch
                     End Try
+                    ar.RemoveAt(0)
                 End While
             Catch ex As Exception
                 ' Any failure only shows a warning; startup continues without a backup.
