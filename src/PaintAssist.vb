@@ -114,8 +114,8 @@ Public Class PaintAssist
       r.Y -= 1
     End If
 
-    ' This reads the cell's own Style, not its inherited style.
-    Dim s As DataGridViewCellStyle = cell2.Style
+    ' This reads the cell's inherited style, which includes the column and grid defaults.
+    Dim s As DataGridViewCellStyle = cell2.InheritedStyle
     Dim backcolor As Color = If(selected, e.CellStyle.SelectionBackColor, e.CellStyle.BackColor)
     Dim forecolor As Color = If(selected, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor)
     Using backbrush As New SolidBrush(backcolor)
@@ -125,7 +125,7 @@ Public Class PaintAssist
       e.Graphics.DrawRectangle(p, r)
     End Using
 
-    Dim flags As TextFormatFlags = PaintAssist.getAlignment(cell2.Style.Alignment)
+    Dim flags As TextFormatFlags = PaintAssist.getAlignment(s.Alignment)
     If s.Alignment = DataGridViewContentAlignment.TopLeft _
       OrElse s.Alignment = DataGridViewContentAlignment.TopCenter _
       OrElse s.Alignment = DataGridViewContentAlignment.TopRight _
