@@ -574,6 +574,7 @@ Public Class ProductData
 
     sdic("STATUS") = StatusId
     sdic("BIKO") = Biko
+    sdic("FILE_PATH") = FilePath
     sdic("MEMO1") = Memo1
     sdic("MEMO2") = Memo2
     sdic("MEMO3") = Memo3
