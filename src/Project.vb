@@ -60,6 +60,8 @@ Public Class ProjectDetail
 
     If 256 < Detail.Length Then
       DisplayDetail = Detail.Substring(0, 256)
+    Else
+      DisplayDetail = Detail
     End If
   End Sub
 
