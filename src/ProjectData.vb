@@ -451,12 +451,12 @@ Public Class ProjectData
             insert_or_update("FINISH_DATE") = DBNull.Value
             insert_or_update("LST_UPD_DATE") = now_date
             If Me.OrderTime.HasValue Then insert_or_update("ORDER_TIME") = Me.OrderTime.Value.ToString("yyyy/MM/dd HH:mm:ss")
-            ' ORDER_DATE and ORDER_PRICE are kept only while OrderStatus is 1; any other status
-            ' writes them back as null.
-            If Me.OrderStatus = 1 Then
+            ' ORDER_DATE and ORDER_PRICE are kept only while OrderStatus is decided (not 0); an
+            ' undecided status writes them back as null.
+            If Me.OrderStatus <> 0 Then
                 If Me.OrderDate.HasValue Then insert_or_update("ORDER_DATE") = Me.OrderDate.Value.ToString("yyyy/MM/dd HH:mm:ss")
             End If
-            If Me.OrderStatus = 1 Then
+            If Me.OrderStatus <> 0 Then
                 If Me.OrderPrice.HasValue Then insert_or_update("ORDER_PRICE") = Me.OrderPrice.Value
             End If
             ' FINISH_DATE is kept only when ProjectStatus is 1; otherwise it is saved as null.
