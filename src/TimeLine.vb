@@ -274,12 +274,12 @@ Public Class TimeLine
             lastBottom = timeLabel.Bottom
         Next
 
-        ' lastLabelBottom still holds the previous build's bottom here, since it is updated after
+        ' lastBottom holds this build's bottom here, while lastLabelBottom is updated after
         ' this loop; 300 - 40 - 3 = 257 without a scroll bar.
         For Each ctrl As Control In bodyPanel.Controls
             If TypeOf ctrl Is TimeRow Then
                 ctrl.Width = bodyPanel.Width - Label_Width - 3 - _
-                (If(bodyPanel.Height < lastLabelBottom, SystemInformation.VerticalScrollBarWidth, 0))
+                (If(bodyPanel.Height < lastBottom, SystemInformation.VerticalScrollBarWidth, 0))
             End If
         Next
         lastLabelBottom = lastBottom
