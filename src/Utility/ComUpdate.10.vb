@@ -454,6 +454,7 @@ Namespace Utility
             Catch
                 sql = "CREATE INDEX SCHEDULE_SDATE ON T_SCHEDULE (START_DATE ASC);"
                 ma.ExecuteNonQuery(sql, True, False)
+                ma.Commit()
             End Try
 
             Try
@@ -463,6 +464,7 @@ Namespace Utility
             Catch
                 sql = "CREATE INDEX SCHEDULE_CUSTOMER_ID ON T_SCHEDULE (CUSTOMER_ID ASC);"
                 ma.ExecuteNonQuery(sql, True, False)
+                ma.Commit()
             End Try
 
             Try
@@ -493,7 +495,7 @@ Namespace Utility
             ma.ExecuteNonQuery(sql, True, False)
 
             ' This Commit covers the index, REGIST_DATE and version changes made since the last
-            ' RollBack.
+            ' RollBack or Commit.
             ma.Commit()
         End Sub
 
