@@ -156,6 +156,7 @@ Namespace Utility
 
                 var_list.Add(sql)
             Catch
+                Throw
             End Try
 
             '消費税率変更のSQLを実行
