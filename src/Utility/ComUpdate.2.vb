@@ -484,7 +484,7 @@ Namespace Utility
 					vbLf & " UPDATE" & _
 					vbLf & "   T_CONTACT" & _
 					vbLf & " SET" & _
-					vbLf & "   FILE_PATH = " & ToVarchar(String.Format("<FILELIST><FILEINFO><NAME>{0}</NAME><PATH>{0}</PATH></FILEINFO></FILELIST>", rpath(i))) & _
+					vbLf & "   FILE_PATH = " & ToVarchar(String.Format("<FILELIST><FILEINFO><NAME>{0}</NAME><PATH>{0}</PATH></FILEINFO></FILELIST>", System.Security.SecurityElement.Escape(rpath(i)))) & _
 					vbLf & " WHERE" & _
 					vbLf & "   CONTACT_ID = " & rid(i).ToString & _
 					vbLf & " "
