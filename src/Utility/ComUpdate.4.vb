@@ -116,7 +116,17 @@ Partial Public Module ComUpdate
                 ' The month and day are placed in the start year and moved forward up to two years
                 ' until they are not before the start. Example: start 2015/06/10 and "0301" give
                 ' 2015/03/01, which becomes 2016/03/01.
-                Dim fmtDate As String = String.Format("{0}/{1}/{2}", CDate(sdateS).Year, mmddS.Substring(0, 2), mmddS.Substring(2, 2))
+                ' A month and day that do not exist in that year, such as 0229, go to the next year
+                ' within the same two that has them.
+                Dim fmtYear As Integer = CDate(sdateS).Year
+                Dim fmtDate As String = String.Format("{0}/{1}/{2}", fmtYear, mmddS.Substring(0, 2), mmddS.Substring(2, 2))
+                Do While Not IsDate(fmtDate) AndAlso fmtYear < CDate(sdateS).Year + 2
+                    fmtYear += 1
+                    fmtDate = String.Format("{0}/{1}/{2}", fmtYear, mmddS.Substring(0, 2), mmddS.Substring(2, 2))
+                Loop
+                If Not IsDate(fmtDate) Then
+                    Continue For
+                End If
 
                 If CDate(fmtDate) < CDate(sdateS) Then
                     fmtDate = CDate(fmtDate).AddYears(1).ToString("yyyy/MM/dd")
