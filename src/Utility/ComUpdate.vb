@@ -52,7 +52,7 @@ Namespace Utility
                         + "データベースが破損する恐れがあります。" + vbCrLf + vbCrLf _
                         + "更新を続行しますか？"
 
-        If MsgBox(message, MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.Question, TITLE) <> MsgBoxResult.Yes Then
+        If MsgBox(message, MsgBoxStyle.Critical Or MsgBoxStyle.YesNo, TITLE) <> MsgBoxResult.Yes Then
           MsgBox("アプリケーションを終了します。", MsgBoxStyle.Information)
           End
 
@@ -377,7 +377,7 @@ Namespace Utility
             serverVersionValue = splitLine(0).Split("="c)(1)
           End If
           If splitLine(1).Contains("download_url") Then
-            downloadUrl = splitLine(1).Split("="c)(1)
+            downloadUrl = splitLine(1).Split(New Char() {"="c}, 2)(1)
           End If
         End If
         Try
