@@ -148,6 +148,9 @@ Namespace Utility
                 End Using
 
             Catch ex As WebException
+                If ex.Response IsNot Nothing Then
+                    ex.Response.Close()
+                End If
                 If use_proxy Then
                     ret = ""
                 Else
