@@ -28,7 +28,7 @@ Public Class ucAttachment
             tsmiRemove.Enabled = Not value
             tsmiRename.Enabled = Not value
             lv.LabelEdit = Not value
-            lblDragAndDrop.Visible = Not value
+            lblDragAndDrop.Visible = Not value AndAlso lv.Items.Count <= 0
         End Set
     End Property
 #End Region
@@ -97,6 +97,7 @@ Public Class ucAttachment
 
             Case e.KeyCode = Keys.F2
                 ' 名称変更
+                If Me.ReadOnly Then Exit Select
                 If Not (0 < lv.SelectedItems.Count) Then
                     Exit Select
                 End If
@@ -183,14 +184,16 @@ Public Class ucAttachment
 
     Private prevValue As String = ""
     Private Sub lv_BeforeLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.LabelEditEventArgs) Handles lv.BeforeLabelEdit
-        prevValue = e.Label
+        prevValue = lv.Items(e.Item).Text
     End Sub
 
     Private Sub lv_AfterLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.LabelEditEventArgs) Handles lv.AfterLabelEdit
-        ' When the label is empty both before and after the edit, there is nothing to report.
+        ' A cancelled edit gives no label, and a label empty both before and after the edit has
+        ' nothing to report.
+        If e.Label Is Nothing Then Exit Sub
         If String.IsNullOrEmpty(prevValue) AndAlso String.IsNullOrEmpty(e.Label) Then Exit Sub
 
-        If String.IsNullOrEmpty(prevValue) AndAlso String.IsNullOrEmpty(e.Label) Then
+        If Not String.IsNullOrEmpty(prevValue) AndAlso Not String.IsNullOrEmpty(e.Label) Then
             If Not prevValue.Equals(e.Label) Then
                 RaiseEvent ItemChanged(Me, EventArgs.Empty)
             End If
