@@ -162,7 +162,7 @@ Public Class ucCustomerContact
                     Dim customer_code As String = CType(mdb.Item("CUSTOMER_CODE", ""), String)
                     Dim customer_name As String = CType(mdb.Item("CUSTOMER_NAME", ""), String)
                     Dim file_path As String
-                    Dim folder_id As Long = CType(mdb.Item("CONTACT_FOLDER_ID", ""), Long)
+                    Dim folder_id As Long = CType(mdb.Item("CONTACT_FOLDER_ID", -1), Long)
                     Dim folder_name As String = CType(mdb.Item("CONTACT_FOLDER_NAME", ""), String)
                     Dim title As String = CType(mdb.Item("TITLE", ""), String)
                     file_path = CType(mdb.Item("FILE_PATH", ""), String)
@@ -445,6 +445,8 @@ Public Class ucCustomerContact
                     dgv.MouseDownCancel = True
                 End If
             End If
+        Else
+            tv.SelectedNode = selectedNode
         End If
 
         isDragging = False
@@ -464,13 +466,13 @@ Public Class ucCustomerContact
             Exit Sub
         End If
 
-        ' This is set before the permission check. Because of that, the drag source also restores
-        ' its folder selection when writing is refused.
-        isDropped = True
-
         If DataBase.CheckWritePermission(True) = False Then
             Exit Sub
         End If
+
+        ' This is set after the permission check. Because of that, the drag source keeps its rows
+        ' and restores its folder selection when writing is refused.
+        isDropped = True
 
         Dim treeNode As TreeNode = tv.SelectedNode
 
