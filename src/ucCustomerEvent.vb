@@ -431,7 +431,7 @@ Public Class ucCustomerEvent
 
         If e.ColumnIndex = colEvent2Status.Index Then
             Dim status As Boolean = row.Cells(e.ColumnIndex).GetEditedFormattedValue(e.RowIndex, DataGridViewDataErrorContexts.Display)
-            Utility.Update.SetEventStatus(event_id, sdate, True)
+            Utility.Update.SetEventStatus(event_id, sdate, status)
         ElseIf e.ColumnIndex = colEvent2ChangeButton.Index Then
             event2DoubleClickFunction()
             ' Returns early because event2DoubleClickFunction reloads on its own, and only when
