@@ -336,7 +336,7 @@ Public Class ucCustomerOfficial
         Dim msg As String = "顧客番号:{1}{0}顧客名:{2}{0}{0}この顧客とのリンクを解除します。{0}よろしいですか？"
         Dim lcust_code As String = CStr(Me.dgvOfficial.SelectedRows(0).Cells(Me.colOfficialCode.Index).Value)
         Dim lcust_name As String = CStr(Me.dgvOfficial.SelectedRows(0).Cells(Me.colOfficialName.Index).Value)
-        lcust_code = lcust_code.Replace("L", "")
+        If lcust_code.StartsWith("L") Then lcust_code = lcust_code.Substring(1)
 
         msg = String.Format(msg, vbLf, lcust_code, lcust_name)
         If Not MsgBox(msg, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "リンク解除") = MsgBoxResult.Yes Then Return
