@@ -154,7 +154,7 @@ Public Class ucEmPanel
         ' "1 = 1" lets callers AND the result in unconditionally when no row is chosen.
         If target Is Nothing OrElse target.Tag Is Nothing Then Return "1 = 1"
 
-        Dim str As String = DirectCast(target.Tag, String).Trim()
+        Dim str As String = Convert.ToString(target.Tag).Trim()
         If str = "" Then Return "1 = 1"
 
         Dim ret As String = ""
@@ -162,6 +162,7 @@ Public Class ucEmPanel
         Dim list As New List(Of String)
 
         For Each cn In str
+            If cn.Trim() = "" Then Continue For
             ' For "ｶｷｸｹｺ" this yields "(CUSTOMER_KANA LIKE 'ｶ%' OR ... LIKE 'ｺ%')".
             ret = String.Format("CUSTOMER_KANA LIKE '{0}%'", cn)
             list.Add(ret)
