@@ -594,9 +594,9 @@ Public Class ucNavigation
 		Dim sql4 As String = Me.getContactSql4()
 
 		Using ma As New Dsr.DB.MDBAssist
-			' This counts every open contact in the table. It ignores CustomerId and LIMIT_DATE,
-			' so the button count can differ from the listed rows.
-			cont = CInt(ma.ExecuteScalar("COUNT(*) AS CNT", "T_CONTACT_HEAD", "STATUS = 0", "", 0))
+			' This counts open contacts, limited to the customer when CustomerId is set. It ignores
+			' LIMIT_DATE, so the button count can differ from the listed rows.
+			cont = CInt(ma.ExecuteScalar(Me.getContactSql1(), param, 0))
 			ma.ExecuteReader(sql4)
 			While (ma.Read())
 				Dim id As Long = CLng(ma("CONTACT_ID", -1))
