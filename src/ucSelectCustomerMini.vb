@@ -88,7 +88,7 @@ Public Class ucSelectCustomerMini
     Dim prevValue As String = ""
 
 
-    Private Sub txtKana_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKana.Enter
+    Private Sub txtKana_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKana.Enter, txtTel.Enter
         Me.prevValue = CType(sender, TextBox).Text
     End Sub
 
@@ -212,6 +212,7 @@ Public Class ucSelectCustomerMini
         ' The letters are written into the SQL text, not passed as parameters. They come only
         ' from the fixed strings in rdoNameP_CheckedChanged.
         For Each ltr As String In kanaChars
+            If ltr.Trim = "" Then Continue For
             sqlFormat = "CUSTOMER_KANA LIKE '{0}%'"
             sqlFormat = String.Format(sqlFormat, ltr)
             sqlList.Add(sqlFormat)
