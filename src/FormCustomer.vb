@@ -496,6 +496,7 @@ Public Partial Class FormCustomer
 
         Dim furigana As String = fcb.SelectedFurigana
         For Each se As Char In furigana
+            If Char.IsWhiteSpace(se) Then Continue For
             ' Each selected furigana character becomes its own prefix match. For example, a
             ' selection of two characters gives two LIKE 'x%' terms joined by OR. The character
             ' goes straight into the SQL text, so any single quote is doubled to keep the literal
