@@ -77,6 +77,30 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub CommandWithoutNumberOrKanaStillListsTheCustomers()
+        TestDb.Fresh()
+        ' A call with no caller number, as a telephone link passes it.
+        FormCustomer.CommanLine.Add("tel=")
+        Dim f As FormCustomer = ShownMainWindow()
+        Assert.Equal("テスト顧客", CStr(Grid(f)("column2", 0).Value))
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub SalesCountFromZeroInTheAdvancedSearchListsCustomersWithoutSales()
+        TestDb.Fresh()
+        Dim f As FormCustomer = ShownMainWindow()
+        Using dlg As New DialogSearchCustomerCondition()
+            dlg.Show(f)
+            Ctl(Of Control)(dlg, "ltbSalesCountS").Text = "0"
+            Ctl(Of Control)(dlg, "ltbSalesCountE").Text = "5"
+            dlg.Search()
+            Assert.Equal("テスト顧客", CStr(Grid(f)("column2", 0).Value))
+        End Using
+        f.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub RememberedSortOrdersTheRowsAfterEachSearch()
         TestDb.Fresh()
         CustomerTests.AddCustomer(101, "ア", "ｱ", "", "")

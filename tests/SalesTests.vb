@@ -94,6 +94,17 @@ Public Class SalesTests
             Assert.Equal({"顧客名が入力されていません。"}, texts)
             Assert.Equal("売上から登録", CStr(Scalar("SELECT CUSTOMER_NAME FROM M_CUSTOMER WHERE CUSTOMER_ID = " & dlg.NewCustomerId)))
         End Using
+        ' Customer codes with letters: the new customer still gets a numbered code.
+        Using ma As New MDBAssist(MDBAssist.OpenMode.Write)
+            ma.UpdateData("M_CUSTOMER", New Dictionary(Of String, Object) From {{"CUSTOMER_CODE", "A-1"}}, "CUSTOMER_ID = 1", True, False)
+            ma.UpdateData("M_CUSTOMER", New Dictionary(Of String, Object) From {{"CUSTOMER_CODE", "A-2"}}, "CUSTOMER_ID <> 1", True, False)
+            ma.Commit()
+        End Using
+        Using dlg As New DialogInsertCustomerFromSales("英字コードの次")
+            dlg.Show()
+            Ctl(Of Button)(dlg, "btnSave").PerformClick()
+            Assert.True(IsNumeric(Scalar("SELECT CUSTOMER_CODE FROM M_CUSTOMER WHERE CUSTOMER_ID = " & dlg.NewCustomerId)))
+        End Using
     End Sub
 
     <Fact>

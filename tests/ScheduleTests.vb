@@ -36,6 +36,29 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
+    Public Sub MonthDayNoticeHasNoDayBeforeItsStart()
+        TestDb.Fresh()
+        Using f As New FormEditEvent(EditMode.Insert, -1, 1)
+            f.Show()
+            Ctl(Of TextBox)(f, "txtTitle").Text = "棚卸"
+            Ctl(Of TextBox)(f, "txtDetail").Text = "年二回の棚卸"
+            Ctl(Of Fensavex.Controls.CalendarTextBox)(f, "ctbStartDate").Value = #6/1/2024#
+            Ctl(Of ComboBox)(f, "cmbRepeatMode").SelectedValue = CInt(RepeatMode.SelectMonth)
+            For Each md As String In {"03/01", "09/01"}
+                Ctl(Of Fensavex.Controls.CalendarTextBox)(f, "ctbMD").Text = md
+                Ctl(Of Button)(f, "btnAddMD").PerformClick()
+            Next
+            Ctl(Of Fensavex.Controls.CalendarTextBox)(f, "ctbEndDate").Value = #12/31/2025#
+            ContactTests.Click(f, "tsbSave")
+            Assert.Equal(DialogResult.OK, f.DialogResult)
+        End Using
+        Dim id As Long = CLng(Value("SELECT EVENT_ID FROM T_EVENT WHERE TITLE = '棚卸'"))
+        ' 2024/09/01, 2025/03/01 and 2025/09/01; 2024/03/01 lies before the start.
+        Assert.Equal(3, CInt(Value("SELECT COUNT(*) FROM T_EVENT_DATA WHERE EVENT_ID = " & id)))
+        Assert.Equal(#9/1/2024#, CDate(Value("SELECT MIN(SDATE) FROM T_EVENT_DATA WHERE EVENT_ID = " & id)).Date)
+    End Sub
+
+    <Fact>
     Public Sub ScheduleOnSeveralDatesGetsOneRowEachAndShowsInTheMonth()
         TestDb.Fresh()
         Using f As New FormEditSchedule(EditMode.Insert, Now)
