@@ -10,7 +10,7 @@ Public Class BaseForm
     Public Event NeedToSave As EventHandler
 
     Private Shared _ApplicationIcon As Icon
-    Private prevWinodwState As FormWindowState = FormWindowState.Normal
+    Private prevWindowState As FormWindowState = FormWindowState.Normal
     Private prevValue As Object = Nothing
 
     ''' <summary>
@@ -300,10 +300,10 @@ Public Class BaseForm
             _normalSize = Me.Size
         End If
         ' The form is repainted once after it comes back from minimized.
-        If prevWinodwState = FormWindowState.Minimized Then
+        If prevWindowState = FormWindowState.Minimized Then
             Me.Refresh()
         End If
-        prevWinodwState = WindowState
+        prevWindowState = WindowState
     End Sub
 
     Private Sub BaseForm_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress

@@ -397,7 +397,7 @@ Public Class CSVIO
     Dim filename As String = "顧客マネージャー取込テンプレート.csv"
     Dim errflg As Integer = 0
     Dim msg As String = ""
-    Dim msgstlye As MsgBoxStyle = MsgBoxStyle.Information
+    Dim msgStyle As MsgBoxStyle = MsgBoxStyle.Information
     Dim data_cells = New List(Of String())
     Dim error_cells = New List(Of String())
 
@@ -425,7 +425,7 @@ Public Class CSVIO
             If (errflg Xor 1) <> 0 Then
               msg = "フィールド数が多すぎるデータがあるため取り込めませんでした。"
               msg = String.Format(msg, vbLf)
-              MsgBox(msg, msgstlye, My.Application.Info.ProductName)
+              MsgBox(msg, msgStyle, My.Application.Info.ProductName)
               Exit Sub
             End If
           Case Else
@@ -466,7 +466,7 @@ Public Class CSVIO
           ' trimming notice at the end.
           errflg = errflg Or err_msg
           If 0 < err_msg AndAlso (Not String.IsNullOrEmpty(msg)) Then
-            MsgBox(msg, msgstlye, My.Application.Info.ProductName)
+            MsgBox(msg, msgStyle, My.Application.Info.ProductName)
             Exit Sub
           End If
 
@@ -478,7 +478,7 @@ Public Class CSVIO
           Dim dup As Object = db.ExecuteScalar("CUSTOMER_CODE", "M_CUSTOMER", "CUSTOMER_CODE = '" & Replace(cd.CustomerCode, "'", "''") & "'", "", Nothing)
           If dup IsNot Nothing Then
             msg = "顧客番号が重複しているデータがあるため取り込めませんでした。"
-            MsgBox(msg, msgstlye, My.Application.Info.ProductName)
+            MsgBox(msg, msgStyle, My.Application.Info.ProductName)
             Exit Sub
           End If
 
@@ -489,7 +489,7 @@ Public Class CSVIO
             If customer.CustomerCode.Equals(cd.CustomerCode) Then
               If (errflg Xor 4) <> 0 Then
                 msg = "ファイル内で顧客番号が重複しているデータがあるため取り込めませんでした。"
-                MsgBox(msg, msgstlye, My.Application.Info.ProductName)
+                MsgBox(msg, msgStyle, My.Application.Info.ProductName)
                 Exit Sub
               End If
             End If

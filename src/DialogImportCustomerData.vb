@@ -260,10 +260,10 @@ Public Class DialogImportCustomerData
     ''' <remarks></remarks>
     Protected Overrides Function ImportFields(ByVal fieldsArray As System.Collections.Generic.IEnumerable(Of String())) As Integer
         Dim errorCode As Integer = 0
-        Dim magStr As String = ""
+        Dim msgStr As String = ""
         Dim infoStr As String = ""
         Dim importCount As Integer = 0
-        Dim impoSeccessCount As Integer = 0     '登録処理までいけた数
+        Dim importSuccessCount As Integer = 0     '登録処理までいけた数
         Dim codeList As New List(Of String)
         Dim cutCount As Long = 0                          '文字数を超えた件数
         Dim cutCountHansu As Integer = -1                 '文字数を超えた行数（半角数値の件数）
@@ -306,9 +306,9 @@ Public Class DialogImportCustomerData
             '取り込める件数が一つも無い場合
             If importCount <= 0 Then
 
-                magStr = "取込可能なデータがありません。"
+                msgStr = "取込可能なデータがありません。"
 
-                MsgBox(magStr, MsgBoxStyle.Exclamation, Me.Text)
+                MsgBox(msgStr, MsgBoxStyle.Exclamation, Me.Text)
 
                 Return -1
 
@@ -316,21 +316,21 @@ Public Class DialogImportCustomerData
 
             '進捗ダイアログを閉じる際に制御が戻ってくるので、取込確認を行う
             '確認ダイアログを表示する
-            magStr = "{0:N0}件の" & Me.KindName & "データを取り込みます。{1}{1}よろしいですか？"
+            msgStr = "{0:N0}件の" & Me.KindName & "データを取り込みます。{1}{1}よろしいですか？"
 
             ' cutCount counts truncated fields across the whole file. Any nonzero total adds the
             ' truncation warning. The warning is appended before String.Format so that its {1}
             ' also becomes a line feed.
             If cutCount <> 0 Then   'メッセージ追加
-                magStr &= vbLf & _
+                msgStr &= vbLf & _
                 "※ファイル中に文字数が多すぎる項目があります。{1}　このまま取り込むと超過分は切り捨てられます。"
             End If
             ' データ登録 メッセージ修正 ↓
-            magStr = String.Format(magStr, importCount, vbLf)
+            msgStr = String.Format(msgStr, importCount, vbLf)
             ' データ登録 メッセージ修正 ↑
 
             '取込に同意されなかったときは終了する
-            If MsgBox(magStr, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, Me.Text) <> MsgBoxResult.Yes Then
+            If MsgBox(msgStr, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, Me.Text) <> MsgBoxResult.Yes Then
 
                 Return -1
 
@@ -343,19 +343,19 @@ Public Class DialogImportCustomerData
                     ' The customer limit is checked again before each save, because saving can
                     ' reach it partway through the file. The return value then becomes the number
                     ' of rows actually saved.
-                    importCount = impoSeccessCount
+                    importCount = importSuccessCount
                     Exit For
                 End If
 
                 '項目データを保存する
                 SaveCustomerData(ma, cells)
-                impoSeccessCount += 1
+                importSuccessCount += 1
 
                 'プログレスバーに進捗を送る
-                Me.bwImport.ReportProgress(3, impoSeccessCount)
+                Me.bwImport.ReportProgress(3, importSuccessCount)
                 ' Step 4 reports check work and save work as one total. With 10 checked rows, the
                 ' value is 13 after the 3rd save and 20 at the end.
-                Me.bwImport.ReportProgress(4, importCount + impoSeccessCount)
+                Me.bwImport.ReportProgress(4, importCount + importSuccessCount)
 
             Next
             ' Nothing is committed until every checked row has been saved. Each earlier Return -1
@@ -1330,7 +1330,7 @@ Public Class DialogImportCustomerData
     ''' <returns>True:問題なし/False:エラー発生</returns>
     ''' <remarks></remarks>
     Private Function CheckPrefecture(ByVal name As String, ByVal count As Integer, ByVal itemName As String, ByRef id As Integer) As Boolean
-        Dim magstr As String
+        Dim msgStr As String
 
         If String.IsNullOrEmpty(name) Then
             id = -1
@@ -1338,12 +1338,12 @@ Public Class DialogImportCustomerData
             id = Prefectural.ToNumber(name)
             If (id < 0) Then
                 'エラー処理
-                magstr = "{0:N0}行目の{1}に不正な都道府県が設定されています。" & vbLf & vbLf & _
+                msgStr = "{0:N0}行目の{1}に不正な都道府県が設定されています。" & vbLf & vbLf & _
                             itemName & "：" & name
 
-                magstr = String.Format(magstr, count + 1, itemName)
+                msgStr = String.Format(msgStr, count + 1, itemName)
 
-                MsgBox(magstr, MsgBoxStyle.Exclamation, Me.Text)
+                MsgBox(msgStr, MsgBoxStyle.Exclamation, Me.Text)
 
                 Return False
             End If

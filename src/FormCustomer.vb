@@ -723,7 +723,7 @@ Public Partial Class FormCustomer
         Me.advancedSearchDialog = Nothing
     End Sub
 
-    Private Sub CloseAdvanedSearchDialog()
+    Private Sub CloseAdvancedSearchDialog()
         If Me.advancedSearchDialog Is Nothing Then
             Exit Sub
         End If

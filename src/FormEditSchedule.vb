@@ -612,8 +612,8 @@ Public Class FormEditSchedule
         Dim tantouIds As Integer() = DataBase.Master.SplitTantouIdToIntgers(Me.TantouId)
 
         ' The same timestamp goes into every row written by this save.
-        Dim dtserrialNow As DateTime = Now
-        Dim raddate As String = dtserrialNow.ToString("yyyy/MM/dd HH:mm:ss")
+        Dim dtSerialNow As DateTime = Now
+        Dim raddate As String = dtSerialNow.ToString("yyyy/MM/dd HH:mm:ss")
 
         Dim schedules As New List(Of Long)
 

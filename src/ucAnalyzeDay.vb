@@ -226,7 +226,7 @@ Public Class ucAnalyzeDay
                 End Using
 
             End Using
-            Me.CalcurationSumValues(targetCustomers.Count, products_sum)
+            Me.CalculateSumValues(targetCustomers.Count, products_sum)
         Catch ex As Exception
             ' Every exception is rethrown unchanged.
             If ex Is Nothing Then
@@ -241,7 +241,7 @@ Public Class ucAnalyzeDay
     ''' of list rows. The counts are accumulated as numbers and only formatted at the end, so the
     ''' formatting must stay after the loop.
     ''' </summary>
-    Private Sub CalcurationSumValues(ByVal customer_count As Long, ByVal products_count As Long)
+    Private Sub CalculateSumValues(ByVal customer_count As Long, ByVal products_count As Long)
         '--------------------------------------------------
         'もう一度集計しなおし
         '--------------------------------------------------

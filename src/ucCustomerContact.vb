@@ -168,7 +168,7 @@ Public Class ucCustomerContact
                     file_path = CType(mdb.Item("FILE_PATH", ""), String)
                     Dim limit_date As String = CType(mdb.Item("LIMIT_DATE", ""), String)
                     Dim official_name As String = CType(mdb.Item("OFFICIAL_NAME", ""), String)
-                    Dim tatouId As String = CType(mdb.Item("TANTOU_ID", "<-1>"), String)
+                    Dim tantouId As String = CType(mdb.Item("TANTOU_ID", "<-1>"), String)
 
                     Dim sdate As String = ""
                     Dim tantouName As String = ""
@@ -190,9 +190,9 @@ Public Class ucCustomerContact
                     "</head>" & _
                     "<body>"
 
-                    Dim isRoop As Boolean = True
+                    Dim isLoop As Boolean = True
                     Dim index As Integer = 0
-                    Dim lst_tantou_name() As String = DataBase.Master.GetTantouNames(mdb_x, tatouId)
+                    Dim lst_tantou_name() As String = DataBase.Master.GetTantouNames(mdb_x, tantouId)
                     Dim bkTantou As String = String.Join(", ", lst_tantou_name)
 
                     ' Only STATUS = 1 counts as done. Any other value shows as "未".
@@ -233,11 +233,11 @@ Public Class ucCustomerContact
                     ' Bodies come back ordered by SDATE descending, so the first row read is the
                     ' newest entry. Only that row sets the date and recorder shown in the list.
                     While mdb_x.Read()
-                        If isRoop Then
+                        If isLoop Then
                             sdate = CType(mdb_x.Item("SDATE", ""), String)
                             tantouName = CType(mdb_x.Item("TANTOU_NAME", ""), String)
 
-                            isRoop = False
+                            isLoop = False
                         End If
 
                         Dim nameAttachFile As String = ""
@@ -636,9 +636,9 @@ Public Class ucCustomerContact
         Dim parentNode As TreeNode = tv.Nodes(0)
         ' Only direct children of the root are searched. If the earlier folder is gone, the root
         ' is selected instead.
-        For Each chieldNode As TreeNode In parentNode.Nodes
-            If chieldNode.Tag = current_id Then
-                tv.SelectedNode = chieldNode
+        For Each childNode As TreeNode In parentNode.Nodes
+            If childNode.Tag = current_id Then
+                tv.SelectedNode = childNode
                 Exit Sub
             End If
         Next

@@ -56,7 +56,7 @@ Partial Class ucSelectCustomer
         Me.Label4 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label5 = New System.Windows.Forms.Label
-        Me.lblCusotmerCount = New System.Windows.Forms.Label
+        Me.lblCustomerCount = New System.Windows.Forms.Label
         Me.Label3 = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
         Me.txtTel = New System.Windows.Forms.TextBox
@@ -85,7 +85,7 @@ Partial Class ucSelectCustomer
         Me.GroupBox1.Controls.Add(Me.Label4)
         Me.GroupBox1.Controls.Add(Me.Label2)
         Me.GroupBox1.Controls.Add(Me.Label5)
-        Me.GroupBox1.Controls.Add(Me.lblCusotmerCount)
+        Me.GroupBox1.Controls.Add(Me.lblCustomerCount)
         Me.GroupBox1.Controls.Add(Me.Label3)
         Me.GroupBox1.Controls.Add(Me.Label1)
         Me.GroupBox1.Controls.Add(Me.txtTel)
@@ -454,15 +454,15 @@ Partial Class ucSelectCustomer
         Me.Label5.TabIndex = 6
         Me.Label5.Text = "50音検索"
         '
-        'lblCusotmerCount
+        'lblCustomerCount
         '
-        Me.lblCusotmerCount.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.lblCusotmerCount.Location = New System.Drawing.Point(275, 228)
-        Me.lblCusotmerCount.Name = "lblCusotmerCount"
-        Me.lblCusotmerCount.Size = New System.Drawing.Size(119, 12)
-        Me.lblCusotmerCount.TabIndex = 10
-        Me.lblCusotmerCount.Text = "表示件数         0 件"
-        Me.lblCusotmerCount.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblCustomerCount.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblCustomerCount.Location = New System.Drawing.Point(275, 228)
+        Me.lblCustomerCount.Name = "lblCustomerCount"
+        Me.lblCustomerCount.Size = New System.Drawing.Size(119, 12)
+        Me.lblCustomerCount.TabIndex = 10
+        Me.lblCustomerCount.Text = "表示件数         0 件"
+        Me.lblCustomerCount.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'Label3
         '
@@ -568,7 +568,7 @@ Partial Class ucSelectCustomer
     Private WithEvents Label4 As System.Windows.Forms.Label
     Private WithEvents Label2 As System.Windows.Forms.Label
     Private WithEvents Label5 As System.Windows.Forms.Label
-    Private WithEvents lblCusotmerCount As System.Windows.Forms.Label
+    Private WithEvents lblCustomerCount As System.Windows.Forms.Label
     Private WithEvents Label3 As System.Windows.Forms.Label
     Private WithEvents Label1 As System.Windows.Forms.Label
     Private WithEvents txtTel As System.Windows.Forms.TextBox

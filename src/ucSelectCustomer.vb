@@ -95,7 +95,7 @@ Public Class ucSelectCustomer
         dgvCustomer.Rows.Clear()
         ' "N0" adds group separators, then the number is padded to 9 characters. For example, 1234
         ' gives "    1,234", so the label reads "表示件数     1,234 件".
-        lblCusotmerCount.Text = String.Format(COUNT_FORMAT, dgvCustomer.Rows.Count.ToString("N0").PadLeft(COUNT_LENGTH))
+        lblCustomerCount.Text = String.Format(COUNT_FORMAT, dgvCustomer.Rows.Count.ToString("N0").PadLeft(COUNT_LENGTH))
     End Sub
 
     Private Sub ltbWord_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKana.TextChanged, txtTel.TextChanged
@@ -366,7 +366,7 @@ Public Class ucSelectCustomer
         End If
 
         '○件数の設定
-        lblCusotmerCount.Text = String.Format(COUNT_FORMAT, dgvCustomer.Rows.Count.ToString("N0").PadLeft(COUNT_LENGTH))
+        lblCustomerCount.Text = String.Format(COUNT_FORMAT, dgvCustomer.Rows.Count.ToString("N0").PadLeft(COUNT_LENGTH))
 
     End Sub
 
@@ -401,7 +401,7 @@ Public Class ucSelectCustomer
         rdoNameC4.Checked = False
         rdoNameC5.Checked = False
         dgvCustomer.Rows.Clear()
-        lblCusotmerCount.Text = String.Format(COUNT_FORMAT, dgvCustomer.Rows.Count.ToString("N0").PadLeft(COUNT_LENGTH))
+        lblCustomerCount.Text = String.Format(COUNT_FORMAT, dgvCustomer.Rows.Count.ToString("N0").PadLeft(COUNT_LENGTH))
     End Sub
 
     Private Sub dgvCustomer_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvCustomer.CellDoubleClick

@@ -54,7 +54,7 @@ Partial Class ucSelectCustomerMini
         Me.Label1 = New System.Windows.Forms.Label
         Me.Label7 = New System.Windows.Forms.Label
         Me.Label10 = New System.Windows.Forms.Label
-        Me.lblCusotmerCount = New System.Windows.Forms.Label
+        Me.lblCustomerCount = New System.Windows.Forms.Label
         Me.Label11 = New System.Windows.Forms.Label
         Me.Label12 = New System.Windows.Forms.Label
         Me.txtTel = New System.Windows.Forms.TextBox
@@ -81,7 +81,7 @@ Partial Class ucSelectCustomerMini
         Me.gbCustomer.Controls.Add(Me.Label1)
         Me.gbCustomer.Controls.Add(Me.Label7)
         Me.gbCustomer.Controls.Add(Me.Label10)
-        Me.gbCustomer.Controls.Add(Me.lblCusotmerCount)
+        Me.gbCustomer.Controls.Add(Me.lblCustomerCount)
         Me.gbCustomer.Controls.Add(Me.Label11)
         Me.gbCustomer.Controls.Add(Me.Label12)
         Me.gbCustomer.Controls.Add(Me.txtTel)
@@ -454,15 +454,15 @@ Partial Class ucSelectCustomerMini
         Me.Label10.TabIndex = 6
         Me.Label10.Text = "50音検索"
         '
-        'lblCusotmerCount
+        'lblCustomerCount
         '
-        Me.lblCusotmerCount.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.lblCusotmerCount.Location = New System.Drawing.Point(252, 206)
-        Me.lblCusotmerCount.Name = "lblCusotmerCount"
-        Me.lblCusotmerCount.Size = New System.Drawing.Size(119, 12)
-        Me.lblCusotmerCount.TabIndex = 10
-        Me.lblCusotmerCount.Text = "表示件数         0 件"
-        Me.lblCusotmerCount.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblCustomerCount.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblCustomerCount.Location = New System.Drawing.Point(252, 206)
+        Me.lblCustomerCount.Name = "lblCustomerCount"
+        Me.lblCustomerCount.Size = New System.Drawing.Size(119, 12)
+        Me.lblCustomerCount.TabIndex = 10
+        Me.lblCustomerCount.Text = "表示件数         0 件"
+        Me.lblCustomerCount.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'Label11
         '
@@ -571,7 +571,7 @@ Partial Class ucSelectCustomerMini
     Private WithEvents Label1 As System.Windows.Forms.Label
     Private WithEvents Label7 As System.Windows.Forms.Label
     Private WithEvents Label10 As System.Windows.Forms.Label
-    Private WithEvents lblCusotmerCount As System.Windows.Forms.Label
+    Private WithEvents lblCustomerCount As System.Windows.Forms.Label
     Private WithEvents Label11 As System.Windows.Forms.Label
     Private WithEvents Label12 As System.Windows.Forms.Label
     Private WithEvents txtTel As System.Windows.Forms.TextBox

@@ -77,7 +77,7 @@ Public Class ucSelectCustomerMini
         Me.txtTel.Text = ""
         Me.dgvCustomer.Rows.Clear()
 
-        lblCusotmerCount.Text = String.Format(COUNT_FORMAT, dgvCustomer.Rows.Count.ToString("N0").PadLeft(COUNT_LENGTH))
+        lblCustomerCount.Text = String.Format(COUNT_FORMAT, dgvCustomer.Rows.Count.ToString("N0").PadLeft(COUNT_LENGTH))
 
     End Sub
 
@@ -404,7 +404,7 @@ Public Class ucSelectCustomerMini
 
         ' The count is grouped and padded to COUNT_LENGTH, so 1234 shows as "表示件数     1,234
         ' 件". This matches the designer's initial text for 0.
-        lblCusotmerCount.Text = String.Format(COUNT_FORMAT, dgvCustomer.Rows.Count.ToString("N0").PadLeft(COUNT_LENGTH))
+        lblCustomerCount.Text = String.Format(COUNT_FORMAT, dgvCustomer.Rows.Count.ToString("N0").PadLeft(COUNT_LENGTH))
 
     End Sub
 
@@ -491,7 +491,7 @@ Public Class ucSelectCustomerMini
 
         Me.dgvCustomer.Rows.Clear()
 
-        Me.lblCusotmerCount.Text = String.Format(COUNT_FORMAT, dgvCustomer.Rows.Count.ToString("N0").PadLeft(COUNT_LENGTH))
+        Me.lblCustomerCount.Text = String.Format(COUNT_FORMAT, dgvCustomer.Rows.Count.ToString("N0").PadLeft(COUNT_LENGTH))
 
 
     End Sub

@@ -615,14 +615,14 @@ Public Class FormBulkEditMasterProduct
     ''' <remarks></remarks>
     Private Sub clearBulkInputArea()
 
-        Dim celll_head As DataGridViewCell
+        Dim cell_head As DataGridViewCell
 
-        For Each celll_head In dgvHead.Rows(0).Cells
-            celll_head.Value = Nothing
-            celll_head.Style = Nothing
+        For Each cell_head In dgvHead.Rows(0).Cells
+            cell_head.Value = Nothing
+            cell_head.Style = Nothing
             ' Tag is reset to False rather than Nothing; bulkSetChangedValues treats both as
             ' unchanged.
-            celll_head.Tag = False
+            cell_head.Tag = False
         Next
 
     End Sub

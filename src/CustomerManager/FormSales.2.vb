@@ -114,7 +114,7 @@ Partial Public Class FormSales
     Private Sub tc_Selecting(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles tc.Selecting
         'タブの選択後にクエリを行うと全件取得後に選択範囲抽出を行っている感じのラグが発生
         'するため、作られる抽出条件をシンプルにするためタブ選択前にグリッドをクリアする
-        CleraSalesDataGridView()
+        ClearSalesDataGridView()
         ' Cases 0 and 1 go by position and assume the customer tab comes first and the search tab
         ' second; reordering the tab pages breaks this.
         Select Case e.TabPageIndex
@@ -278,7 +278,7 @@ Partial Public Class FormSales
     ''' <summary>
     ''' 売上一覧をクリア
     ''' </summary>
-    Private Sub CleraSalesDataGridView()
+    Private Sub ClearSalesDataGridView()
         ' The customer list in usc is cleared along with the sales grid, so switching tabs always
         ' starts from empty lists.
         usc.Clear()

@@ -294,7 +294,7 @@ Partial Public Module ComUpdate
 
         ' This becomes True only when M_OFFICIAL_TYPE did not exist yet. It gates the staff copy
         ' below, so that copy runs once and not on a repeated upgrade.
-        Dim isExitsOther As Boolean
+        Dim isExistsOther As Boolean
 
         Try
             sql = "SELECT CUSTOMER_RYAKU2 FROM M_CUSTOMER"
@@ -394,12 +394,12 @@ Partial Public Module ComUpdate
 
 
         ' M_OFFICIAL_TYPEテーブルが存在しない場合は、作成する
-        isExitsOther = False
+        isExistsOther = False
         Try
             sql = "SELECT * FROM M_OFFICIAL_TYPE"
             ma.ExecuteReader(sql)
         Catch ex As Exception
-            isExitsOther = True
+            isExistsOther = True
             ' テーブルの作成
             sql = vbLf & _
             " CREATE TABLE" & vbLf & _
@@ -491,7 +491,7 @@ Partial Public Module ComUpdate
         Next
         insertDataC.Clear()
 
-        If isExitsOther Then
+        If isExistsOther Then
             ' 担当者
             contactListC.Clear()
 
