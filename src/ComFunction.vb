@@ -127,7 +127,7 @@ Public Module ComFunction
     Public Sub SetInitialData()
         ' The sample data is committed by its own connection before the passwords are touched. If
         ' the second block fails, the sample rows are already written.
-        SetInitialDataFotCustomer()
+        SetInitialDataForCustomer()
         Using ma As New MDBAssist(MDBAssist.OpenMode.ReadWrite)
             ' There is no WHERE clause, so both passwords are blanked on every M_INFO row.
             ma.ExecuteNonQuery("UPDATE M_INFO SET [PASSWORD] = '', [SALES_PASSWORD] = ''", True, False)
@@ -139,7 +139,7 @@ Public Module ComFunction
     End Sub
 
     '顧客のための初期データ
-    Public Sub SetInitialDataFotCustomer()
+    Public Sub SetInitialDataForCustomer()
         ' All three steps share one connection and one Commit. createExcData reads the highest
         ' customer id and uses contact folder 1, so it must run after createCustomer and
         ' createMaster. Every id is fixed, so running this again against a filled database repeats

@@ -210,7 +210,7 @@ Public Class DataBase
         ''' <summary>
         ''' "&lt;1&gt;&lt;3&gt;" の形の担当者IDを配列にする
         ''' </summary>
-        Public Shared Function SplitTantouIdToIntgers(ByVal tantouId As String) As Integer()
+        Public Shared Function SplitTantouIdToIntegers(ByVal tantouId As String) As Integer()
             Dim ids As New List(Of Integer)
             Dim id As Integer
             For Each s As String In If(tantouId, "").Split(New Char() {"<"c, ">"c}, StringSplitOptions.RemoveEmptyEntries)
@@ -230,7 +230,7 @@ Public Class DataBase
             End While
             names(-1) = TANTOU_ALL
             Dim ret As New List(Of String)
-            For Each id As Integer In SplitTantouIdToIntgers(tantouId)
+            For Each id As Integer In SplitTantouIdToIntegers(tantouId)
                 If names.ContainsKey(id) Then ret.Add(names(id))
             Next
             Return ret.ToArray()

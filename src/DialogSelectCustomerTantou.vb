@@ -26,7 +26,7 @@ Public Class DialogSelectCustomerTantou
         InitializeComponent()
         thisCustomerId = customer_id
         ' These IDs decide which rows start ticked when the form loads.
-        tantouIdArray = DataBase.Master.SplitTantouIdToIntgers(tantou_id)
+        tantouIdArray = DataBase.Master.SplitTantouIdToIntegers(tantou_id)
     End Sub
 
     Private Sub DialogSelectCustomerTantou_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

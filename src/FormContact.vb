@@ -750,7 +750,7 @@ Public Class FormContact
                             file_string = ""
 
                             If file_path <> "" Then
-                                files = Attachment.GetFIleInfos(file_path)
+                                files = Attachment.GetFileInfos(file_path)
                                 For Each file As Attachment.FileInfo In files
                                     ' Several attachment paths are joined with CRLF into one CSV
                                     ' field.

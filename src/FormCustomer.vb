@@ -77,7 +77,7 @@ Public Partial Class FormCustomer
     ''' <summary>
     ''' The list is filled outside this form and read once in the Shown handler.
     ''' </summary>
-    Private Shared _commanList As New List(Of String)
+    Private Shared _commandList As New List(Of String)
 
     Private sblCustomer As SortBindingList(Of CustomerData) = Nothing
     Private bsCustomer As BindingSource = Nothing
@@ -97,9 +97,9 @@ Public Partial Class FormCustomer
 
     Private showing As Boolean = False
 
-    Public Shared ReadOnly Property CommanLine() As List(Of String)
+    Public Shared ReadOnly Property CommandLine() As List(Of String)
         Get
-            Return _commanList
+            Return _commandList
         End Get
     End Property
 
@@ -189,9 +189,9 @@ Public Partial Class FormCustomer
 
         ' Command-line arguments replace the first automatic search, because RunCommand does its
         ' own reset and search. The list is cleared before they run so that they run only once.
-        If 0 < CommanLine.Count Then
-            Dim commands() As String = CommanLine.ToArray
-            CommanLine.Clear()
+        If 0 < CommandLine.Count Then
+            Dim commands() As String = CommandLine.ToArray
+            CommandLine.Clear()
             RunCommand(commands)
             GC.Collect()
         Else

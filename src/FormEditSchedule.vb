@@ -609,7 +609,7 @@ Public Class FormEditSchedule
         Dim params_min As New Dictionary(Of String, Object)
 
         ' One row is written per staff ID and per date; three staff on two dates make six rows.
-        Dim tantouIds As Integer() = DataBase.Master.SplitTantouIdToIntgers(Me.TantouId)
+        Dim tantouIds As Integer() = DataBase.Master.SplitTantouIdToIntegers(Me.TantouId)
 
         ' The same timestamp goes into every row written by this save.
         Dim dtSerialNow As DateTime = Now

@@ -863,7 +863,7 @@ Public Class FormEvent
     Select Case True
       Case sender Is Me.tsbInsert
         ' 更新可能回数チェック
-        If Not Utility.Limitter.CheckEvnetCount(CustomerId) Then
+        If Not Utility.Limitter.CheckEventCount(CustomerId) Then
           Exit Sub
         End If
         frm = New FormEditEvent(EditMode.Insert, -1, CustomerId)

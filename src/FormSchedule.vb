@@ -710,7 +710,7 @@ Public Class FormSchedule
             End Using
             ' TANTOU_ID may list several "<id>" entries. Only the first is returned, and -1 when
             ' none is found or the id is 0 or less.
-            Dim tantou As Integer() = DataBase.Master.SplitTantouIdToIntgers(stid)
+            Dim tantou As Integer() = DataBase.Master.SplitTantouIdToIntegers(stid)
             If tantou.Length <> 0 Then
                 tantouId = tantou(0)
             End If
@@ -901,7 +901,7 @@ Public Class FormSchedule
             End Using
 
             For Each s As Schedule In scheduleList
-                Dim tantous As Integer() = DataBase.Master.SplitTantouIdToIntgers(s.TantouId)
+                Dim tantous As Integer() = DataBase.Master.SplitTantouIdToIntegers(s.TantouId)
                 If tantous Is Nothing Then
                     Continue For
                 End If

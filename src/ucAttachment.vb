@@ -38,7 +38,7 @@ Public Class ucAttachment
     Public Sub SetItems(ByVal xml_string As String)
         ' An empty string returns without touching the list or the hint label.
         If xml_string <> "" Then
-            Dim fis As Utility.Attachment.FileInfo() = Utility.Attachment.GetFIleInfos(xml_string)
+            Dim fis As Utility.Attachment.FileInfo() = Utility.Attachment.GetFileInfos(xml_string)
             Utility.Attachment.SetItemToListView(fis, lv, ils, ill, False, Nothing)
             ' The hint label shows only when nothing was loaded.
             lblDragAndDrop.Visible = (lv.Items.Count <= 0)

@@ -127,7 +127,7 @@ Public Class CustomerTests
             Utility.Attachment.SetItemToListView({Path.Combine(dir, "a.txt"), Path.Combine(dir, "フォルダ")}, lv, ils, ill, False, Nothing)
             Assert.Equal(2, ils.Images.Count)
             Assert.Equal(2, ill.Images.Count)
-            Dim fis = Utility.Attachment.GetFIleInfos(Utility.Attachment.GetXMLFromListView(lv))
+            Dim fis = Utility.Attachment.GetFileInfos(Utility.Attachment.GetXMLFromListView(lv))
             Assert.Equal({"a.txt", "フォルダ"}, fis.Select(Function(fi) fi.FileName))
         End Using
     End Sub

@@ -80,7 +80,7 @@ Public Class MainWindowTests
     Public Sub CommandWithoutNumberOrKanaStillListsTheCustomers()
         TestDb.Fresh()
         ' A call with no caller number, as a telephone link passes it.
-        FormCustomer.CommanLine.Add("tel=")
+        FormCustomer.CommandLine.Add("tel=")
         Dim f As FormCustomer = ShownMainWindow()
         Assert.Equal("テスト顧客", CStr(Grid(f)("column2", 0).Value))
         f.Dispose()

@@ -6,7 +6,7 @@ Namespace My
     Partial Class MyApplication
 
         ''' <summary>
-        ''' Copies each launch argument into FormCustomer.CommanLine; a null or empty collection
+        ''' Copies each launch argument into FormCustomer.CommandLine; a null or empty collection
         ''' leaves it untouched.
         ''' </summary>
         Private Sub SetStartupParameters(param As System.Collections.ObjectModel.ReadOnlyCollection(Of String))
@@ -14,7 +14,7 @@ Namespace My
                 Return
             End If
             For Each c As String In param
-                FormCustomer.CommanLine.Add(c)
+                FormCustomer.CommandLine.Add(c)
             Next
         End Sub
 

@@ -63,7 +63,7 @@ Public Class Attachment
     ''' <param name="xml_string"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Shared Function GetFIleInfos(ByVal xml_string As String) As FileInfo()
+    Public Shared Function GetFileInfos(ByVal xml_string As String) As FileInfo()
         Dim file_info_list As New List(Of FileInfo)
         Dim xml_doc As New XmlDocument
         ' With no resolver, DTDs and external entities referenced by the string are not fetched.
@@ -314,7 +314,7 @@ Public Class Attachment
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function GetXMLFromListView(ByVal lv As ListView) As String
-        ' "" is returned both for an empty list and on error. GetFIleInfos throws on "", so
+        ' "" is returned both for an empty list and on error. GetFileInfos throws on "", so
         ' callers must treat "" as no attachments.
         Dim xml_string As String = ""
         Try
@@ -324,7 +324,7 @@ Public Class Attachment
                 For Each lvi As ListViewItem In lv.Items
                     ' ファイルノードもろもろを作成しxelm_rootに追加
                     Dim xelm As XmlElement = xml_doc.CreateElement("FILE_INFO")
-                    ' PATH must come before NAME because GetFIleInfos reads them by position.
+                    ' PATH must come before NAME because GetFileInfos reads them by position.
                     Dim path_xelm As XmlElement = xml_doc.CreateElement("PATH")
                     Dim xtext_path As XmlText = xml_doc.CreateTextNode(CStr(lvi.Tag))
                     path_xelm.AppendChild(xtext_path)

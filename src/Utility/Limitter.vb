@@ -36,7 +36,7 @@ Namespace Utility
     ''' <summary>
     ''' 顧客のお知らせをさらに登録できるか（試用版の上限）
     ''' </summary>
-    Public Shared Function CheckEvnetCount(ByVal customerId As Long) As Boolean
+    Public Shared Function CheckEventCount(ByVal customerId As Long) As Boolean
       If Not MySetting.IsTrial Then Return True
       Dim prm As New Dictionary(Of String, Object)
       prm("@wh_ID") = customerId
