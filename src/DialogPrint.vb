@@ -54,11 +54,11 @@ Public Class DialogPrint
         Me.pbPage.Size = bmp.Size
     End Sub
 
-    Private Sub tsbPrev_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbPrev.Click, tsbNext.Click
+    Private Sub tsbMove_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbPrev.Click, tsbNext.Click
         ShowPage(Me.pageIndex + If(sender Is Me.tsbNext, 1, -1))
     End Sub
 
-    Private Sub tsbZoomIn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbZoomIn.Click, tsbZoomOut.Click
+    Private Sub tsbZoom_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbZoomIn.Click, tsbZoomOut.Click
         Me.zoom = Me.zoom * If(sender Is Me.tsbZoomIn, 1.25!, 0.8!)
         ShowPage(Me.pageIndex)
     End Sub

@@ -30,11 +30,11 @@ Public Class FormMasterContactFolder
     ''' Runs after the exit button has set DialogResult to Cancel and replaces it with editResult,
     ''' so closing after a saved edit still reports OK.
     ''' </summary>
-    Private Sub FormMasterContactType_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FormMasterContactFolder_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.DialogResult = editResult
     End Sub
 
-    Private Sub FormMasterContactType_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormMasterContactFolder_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Call getList()
     End Sub
 

@@ -98,7 +98,7 @@ Public Class ucSelectCustomer
         lblCustomerCount.Text = String.Format(COUNT_FORMAT, dgvCustomer.Rows.Count.ToString("N0").PadLeft(COUNT_LENGTH))
     End Sub
 
-    Private Sub ltbWord_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKana.TextChanged, txtTel.TextChanged
+    Private Sub txtSearch_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKana.TextChanged, txtTel.TextChanged
 
     End Sub
     Private Sub rdoNameP_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdoNameP0.CheckedChanged, rdoNameP1.CheckedChanged, rdoNameP2.CheckedChanged, rdoNameP3.CheckedChanged, rdoNameP4.CheckedChanged, rdoNameP5.CheckedChanged, rdoNameP6.CheckedChanged, rdoNameP7.CheckedChanged, rdoNameP8.CheckedChanged, rdoNameP9.CheckedChanged, rdoNameP10.CheckedChanged
@@ -418,10 +418,10 @@ Public Class ucSelectCustomer
     ''' One prevValue serves both boxes. This works because Leave of one box fires before Enter of
     ''' the next.
     ''' </summary>
-    Private Sub txtKana_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTel.Enter, txtKana.Enter
+    Private Sub txtSearch_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTel.Enter, txtKana.Enter
         prevValue = CType(sender, TextBox).Text
     End Sub
-    Private Sub txtKana_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKana.Leave, txtTel.Leave
+    Private Sub txtSearch_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKana.Leave, txtTel.Leave
         ' The search reruns only when the text changed while the box had focus.
         If prevValue <> CType(sender, TextBox).Text Then
             GetCustomerList()

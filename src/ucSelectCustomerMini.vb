@@ -81,14 +81,14 @@ Public Class ucSelectCustomerMini
 
     End Sub
 
-    Private Sub ltbWord_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtKana.TextChanged, txtTel.TextChanged
+    Private Sub txtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtKana.TextChanged, txtTel.TextChanged
 
     End Sub
 
     Dim prevValue As String = ""
 
 
-    Private Sub txtKana_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKana.Enter, txtTel.Enter
+    Private Sub txtSearch_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKana.Enter, txtTel.Enter
         Me.prevValue = CType(sender, TextBox).Text
     End Sub
 
@@ -96,7 +96,7 @@ Public Class ucSelectCustomerMini
     ''' The grid is re-queried only when the text differs from prevValue. Leaving with unchanged
     ''' text does not reload it.
     ''' </summary>
-    Private Sub txtWord_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtKana.Leave, txtTel.Leave
+    Private Sub txtSearch_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtKana.Leave, txtTel.Leave
         If prevValue <> CType(sender, TextBox).Text Then
             Me.GetCustomerList()
         End If

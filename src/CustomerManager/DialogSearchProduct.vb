@@ -44,7 +44,7 @@ Public Class DialogSearchProduct
         InitializeComponent()
     End Sub
 
-    Private Sub DialogProductSearch_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DialogSearchProduct_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '商品グループのコンボボックスの設定
         DataBase.Master.InitProductGroupComboBox(cmbProductGroup, "")
         ' The dialog opens at the owner's top-left corner.
@@ -54,7 +54,7 @@ Public Class DialogSearchProduct
         End If
     End Sub
 
-    Private Sub DialogProductSearch_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub DialogSearchProduct_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         '検索する
         Call btnSearch.PerformClick()
         'GO TO 「検索結果」

@@ -91,7 +91,7 @@ Public Class FormBulkEditMasterProduct
     ''' <item>フォームの初期化。</item>
     ''' </list>
     ''' </remarks>
-    Private Sub FormMasterBulkEditProduct_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormBulkEditMasterProduct_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Delete mode hides the bulk input area and the editing buttons, and it makes the list
         ' read-only; only Delete and Exit remain.
         If Me.mode = EditMode.Delete Then

@@ -317,7 +317,7 @@ Public Class FormMasterProduct
         cmbProductGroup.SelectedValue = -1
     End Sub
 
-    Private Sub btnFunciton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbInsert.Click, tsbUpdate.Click, tsbDelete.Click, tsbExit.Click, tsbMaster.Click
+    Private Sub tsbFunction_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbInsert.Click, tsbUpdate.Click, tsbDelete.Click, tsbExit.Click, tsbMaster.Click
         Dim selID As Long = -1
         Dim editPd As ProductData = Nothing
         Dim selectedCount As Integer = dgv.SelectedRows.Count
@@ -399,7 +399,7 @@ Public Class FormMasterProduct
         tsbDelete.Enabled = (0 < rowCount)
 
         ' Button captions switch to bulk wording when more than one row is selected, matching the
-        ' dialogs opened in btnFunciton_Click.
+        ' dialogs opened in tsbFunction_Click.
         If 1 < rowCount Then
             tsbUpdate.Text = "一括編集(&E)"
             tsbDelete.Text = "一括削除(&D)"
