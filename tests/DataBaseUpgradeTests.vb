@@ -3,7 +3,7 @@ Imports Mono.Data.Sqlite
 Imports TelreLin.Utility
 
 ''' <summary>
-''' The database of J01: the template, the 2.x upgrade, the 1.x migration and the refusal of a broken file.
+''' The database: the template, the 2.x upgrade, the 1.x migration and the refusal of a broken file.
 ''' </summary>
 Public Class DataBaseUpgradeTests
 

@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports TelreLin.Utility
 
 ''' <summary>
-''' The maker's web services through stubs/VendorServer (J51-J53, J58): update check, serial, licence refusal.
+''' The maker's web services through stubs/VendorServer: update check, serial, licence refusal.
 ''' </summary>
 Public Class VendorServerTests
     Implements IDisposable
