@@ -26,7 +26,7 @@ Public Class FensavexTests
     NewDb()
     Using ma As New MDBAssist(MDBAssist.OpenMode.Transaction)
       ma.InsertData("M_TAX", New Dictionary(Of String, Object) From {{"TAX_ID", 1}, {"TAX_DATE", "1997/04/01"}, {"TAX_VALUE", 5}}, True, False)
-      ' ComUpdate.12.vb's statement: y/m/d literal, a literal made by Now.ToString and a trailing ";".
+      ' The 2.7.0.5 update's statement: y/m/d literal, a literal made by Now.ToString and a trailing ";".
       ma.ExecuteNonQuery("INSERT INTO M_TAX ([TAX_ID], [TAX_DATE], [TAX_VALUE], [LST_ADD_DATE], [LST_UPD_DATE], [TAX_ROUND]) VALUES (2, #2014/04/01#, 8, " & Now.ToString("#yyyy/MM/dd#") & ", #01/01/2012#, 1);", True, False)
       ma.Commit()
       ' SalesConfig.Load's query.
@@ -88,7 +88,7 @@ Public Class FensavexTests
     NewDb()
     Using ma As New MDBAssist(MDBAssist.OpenMode.Transaction)
       ma.InsertData("M_TAX", New Dictionary(Of String, Object) From {{"TAX_ID", 1}}, True, False)
-      ' The 2.1.7 probe (ComUpdate.9.vb) and a failing write both leave the earlier insert in place.
+      ' The 2.1.7 probe and a failing write both leave the earlier insert in place.
       Assert.Throws(Of OleDbException)(Sub() ma.ExecuteReader("SELECT TAX_ROUND2 FROM M_TAX"))
       Assert.Throws(Of OleDbException)(Sub() ma.InsertData("M_TAX", New Dictionary(Of String, Object) From {{"TAX_ID", 1}}, True, False))
       ma.ExecuteNonQuery("ALTER TABLE M_TAX ADD COLUMN [TAX_ROUND2] INT", True, False)
