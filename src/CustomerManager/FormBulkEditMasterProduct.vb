@@ -331,8 +331,6 @@ Public Class FormBulkEditMasterProduct
         ' The result is always Object() {Boolean ok, String message, DataGridViewCell cell to
         ' focus}. Validation stops at the first failing row, and nothing is saved unless every row
         ' passes.
-        Dim base_txt As String = CStr(Me.Invoke(New Func(Of String)(Function() Me.Text)))
-        Dim listRows As ArrayList = CType(Me.Invoke(New Func(Of ArrayList)(Function() New ArrayList(dgvList.Rows))), ArrayList)
         Dim list As List(Of String)
         Dim wh_Args As New Dictionary(Of String, Object)
         Dim prdList As List(Of Integer)
@@ -352,8 +350,8 @@ Public Class FormBulkEditMasterProduct
 
         Dim sql As String = FormMasterProduct.ProductData.GetSql()
         prdList = New List(Of Integer)
-        For Each row In listRows
-            targetUser = DirectCast(Me.Invoke(New Func(Of Object)(Function() row.DataBoundItem)), FormMasterProduct.ProductData)
+        For Each row In dgvList.Rows
+            targetUser = DirectCast(row.DataBoundItem, FormMasterProduct.ProductData)
             prdList.Add(targetUser.ProductId)
         Next
 
@@ -384,10 +382,10 @@ Public Class FormBulkEditMasterProduct
 
         ' The checks run in this order for each row: empty code, code repeated in the list, code
         ' used by another product, empty name, then empty or non-numeric price.
-        For Each row In listRows
-            productCode = getListValue(row, colListCode.Index)
-            custName = getListValue(row, colListName.Index)
-            price = getListValue(row, colListPrice.Index)
+        For Each row In dgvList.Rows
+            productCode = row.Cells(colListCode.Index).Value
+            custName = row.Cells(colListName.Index).Value
+            price = row.Cells(colListPrice.Index).Value
 
             ' 商品コードが空の場合エラー
             If String.IsNullOrEmpty(CType(productCode, String)) Then
@@ -429,7 +427,7 @@ Public Class FormBulkEditMasterProduct
             ' The percentage is scaled by 100 so that two decimals survive the integer
             ' ProgressPercentage. For example, row index 49 of 200 rows gives 50 / 200 * 10000 =
             ' 2500, which is shown as 25.00 %.
-            progress = Convert.ToInt32(CDec((row.Index + 1) / listRows.Count) * 10000)
+            progress = Convert.ToInt32(CDec((row.Index + 1) / dgvList.Rows.Count) * 10000)
             bwInputCheck.ReportProgress(progress, "商品情報－一括編集－ データ検証中 {0:N2} %")
 
             Me.BeginInvoke(New MethodInvoker(AddressOf Me.Invalidate))
@@ -453,7 +451,7 @@ Public Class FormBulkEditMasterProduct
                 prog_rowIdx = prog_rowIdx + 1
                 ' The count uses saved items against grid rows. For example, 3 of 4 saved gives
                 ' 7500, which is shown as "保存中 75.00 %".
-                prog_progress = Convert.ToInt32(CDec(prog_rowIdx / listRows.Count) * 10000)
+                prog_progress = Convert.ToInt32(CDec(prog_rowIdx / dgvList.Rows.Count) * 10000)
                 bwInputCheck.ReportProgress(prog_progress, "商品情報－一括編集－ 保存中 {0:N2} %")
 
             Next
@@ -469,9 +467,6 @@ Public Class FormBulkEditMasterProduct
         e.Result = result_last
         Return
     End Sub
-    Private Function getListValue(ByVal row As DataGridViewRow, ByVal col As Integer) As Object
-        Return Me.Invoke(New Func(Of Object)(Function() row.Cells(col).Value))
-    End Function
     ''' <summary>
     ''' プログレスバーの処理
     ''' </summary>
@@ -485,39 +480,28 @@ Public Class FormBulkEditMasterProduct
 
     End Sub
     Private Sub bwInputCheck_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles bwInputCheck.RunWorkerCompleted
+        ' The controls are re-enabled first, whatever the outcome, so that after an error or a
+        ' failed check the offending cell can be selected and edited.
+        ' 入力を修正できるよう操作可能に戻す
+        Me.Cursor = Cursors.Default
+        Me.Text = "商品情報－一括編集－"
+        Me.tsMenu.Enabled = True
+        Me.dgvHead.Enabled = True
+        Me.dgvList.Enabled = True
         If e.Error IsNot Nothing Then
-            Me.Cursor = Cursors.Default
-            Me.Text = "商品情報－一括編集－"
-            Me.tsMenu.Enabled = True
-            Me.dgvHead.Enabled = True
-            Me.dgvList.Enabled = True
             MsgBox(e.Error.Message, MsgBoxStyle.Exclamation, Me.Text)
             Return
         End If
         Dim result As Object() = CType(e.Result, Object())
-        ' On failure, the controls are re-enabled first so that the offending cell can be selected
-        ' and edited.
         If Not CType(result(0), Boolean) Then
             Dim msg As String = CStr(result(1))
             Dim cell As DataGridViewCell = CType(result(2), DataGridViewCell)
-
-            ' 入力を修正できるよう操作可能に戻す
-            Me.Cursor = Cursors.Default
-            Me.Text = "商品情報－一括編集－"
-            Me.tsMenu.Enabled = True
-            Me.dgvHead.Enabled = True
-            Me.dgvList.Enabled = True
 
             MsgBox(msg, MsgBoxStyle.Exclamation, Me.Text)
             Me.dgvList.CurrentCell = cell
             Me.dgvList.BeginEdit(True)
             Return
         End If
-        Me.Cursor = Cursors.Default
-        Me.Text = "商品情報－一括編集－"
-        Me.tsMenu.Enabled = True
-        Me.dgvHead.Enabled = True
-        Me.dgvList.Enabled = True
         ' After a successful save, the change markers on both grids are reset, so the next bulk
         ' apply starts from a clean state.
         Me.clearBulkInputArea()
