@@ -59,7 +59,7 @@ Public Class FormEditEvent
         Else
             Me.tantouId = String.Format("<{0}>", User.Current.Id)    ' 自身をデフォルトとする
         End If
-        Me.txtTantouNames.Text = If(User.Current.IsAdmin, "全員", String.Join(", ", DataBase.Master.GetTantouNames(Me.tantouId)))
+        Me.txtTantouNames.Text = If(User.Current.IsAdmin, "全員", User.Current.Name)
 
         Me.SetRepeatModeComboBox()
 
