@@ -11,14 +11,14 @@ Public Class VendorServerTests
 
     Private ReadOnly servers As New List(Of Process)
 
-    ''' <summary>Starts the stand-in with the given latest version and sends the program's requests through it.</summary>
-    Private Sub StartServer(ByVal latest As String)
+    ''' <summary>Starts the stand-in with the given latest version (and download link) and sends the program's requests through it.</summary>
+    Private Sub StartServer(ByVal latest As String, Optional ByVal link As String = "")
         Dim l As New TcpListener(IPAddress.Loopback, 0)
         l.Start()
         Dim port As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
         l.Stop()
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VendorServer.exe")
-        Dim p As Process = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} {2}", exe, port, latest)) With {
+        Dim p As Process = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} {2} {3}", exe, port, latest, link)) With {
             .UseShellExecute = False, .RedirectStandardOutput = True})
         servers.Add(p)
         p.StandardOutput.ReadLine()
@@ -37,9 +37,17 @@ Public Class VendorServerTests
         TestDb.Fresh()
         Dim app As Object = GetType(ComUpdate).Assembly.GetType("TelreLin.My.MyProject").GetProperty("Application", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
         Dim current As Version = CType(app, ApplicationServices.ApplicationBase).Info.Version
-        StartServer(New Version(current.Major, current.Minor, current.Build, current.Revision + 1).ToString())
+        Dim newer As String = New Version(current.Major, current.Minor, current.Build, current.Revision + 1).ToString()
+        StartServer(newer)
         Assert.Equal(CheckUpdateResult.Update, ComUpdate.CheckUpdate())
         Assert.Equal("http://www.vendor-site.example/products/customer/download.html", ComUpdate.DownLoadUrl)
+
+        ' The maker's secure link is offered; a link to another site is not.
+        StartServer(newer, "https://www.vendor-site.example/products/customer/download.html")
+        Assert.Equal(CheckUpdateResult.Update, ComUpdate.CheckUpdate())
+        Assert.Equal("https://www.vendor-site.example/products/customer/download.html", ComUpdate.DownLoadUrl)
+        StartServer(newer, "http://other-site.example/setup.exe")
+        Assert.Equal(CheckUpdateResult.None, ComUpdate.CheckUpdate())
 
         StartServer(current.ToString())
         Assert.Equal(CheckUpdateResult.None, ComUpdate.CheckUpdate())

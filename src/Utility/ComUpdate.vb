@@ -390,7 +390,7 @@ Namespace Utility
           Return CheckUpdateResult.None
         End Try
 
-        If downloadUrl.IndexOf("http://") <> 0 Then
+        If downloadUrl.IndexOf("http://www.vendor-site.example/") <> 0 AndAlso downloadUrl.IndexOf("https://www.vendor-site.example/") <> 0 Then
           Return CheckUpdateResult.None
         Else
           _downloadUrl = downloadUrl

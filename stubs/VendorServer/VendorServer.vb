@@ -1,5 +1,5 @@
 ' Stand-in for the maker's web services (upd_check.php, seri_check.php, license_check.php, license_reset.php,
-' report.php). Start: mono VendorServer.exe PORT LATEST_VERSION, then run the program with
+' report.php). Start: mono VendorServer.exe PORT LATEST_VERSION [DOWNLOAD_URL], then run the program with
 ' http_proxy=http://127.0.0.1:PORT; it answers by the last part of the requested path.
 ' A TcpListener is used because Mono's HttpListener refuses proxied requests for other hosts ("Invalid host").
 Imports System.IO
@@ -10,9 +10,11 @@ Imports System.Text
 Module VendorServer
 
     Private latestVersion As String = "2.7.0.5"
+    Private downloadUrl As String = "http://www.vendor-site.example/products/customer/download.html"
 
     Sub Main(ByVal args As String())
         If args.Length > 1 Then latestVersion = args(1)
+        If args.Length > 2 Then downloadUrl = args(2)
         Dim listener As New TcpListener(IPAddress.Loopback, Integer.Parse(args(0)))
         listener.Start()
         Console.WriteLine("VendorServer 127.0.0.1:" & args(0) & " version=" & latestVersion)
@@ -61,7 +63,7 @@ Module VendorServer
         Dim reply As String
         Select Case name
             Case "upd_check.php"
-                reply = "version=" & latestVersion & vbLf & "download_url=http://www.vendor-site.example/products/customer/download.html"
+                reply = "version=" & latestVersion & vbLf & "download_url=" & downloadUrl
             Case "seri_check.php"
                 reply = "serial=" & Guid.NewGuid().ToString("N").Substring(0, 16).ToUpper()
             Case "license_check.php"
