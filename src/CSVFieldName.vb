@@ -64,16 +64,12 @@ Public Enum CSVFieldName
   Official2Unit
   Official2Post
   Official2Memo
-
-  ''' <summary>
-  ''' Declaration order sets Official3's positions: Kana is 59 and Type is 63.
-  ''' </summary>
+  Official3Type
+  Official3Name
   Official3Kana
   Official3Tel
   Official3Mail
   Official3Company
-  Official3Type
-  Official3Name
   Official3Unit
   Official3Post
   Official3Memo
