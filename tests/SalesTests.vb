@@ -65,10 +65,25 @@ Public Class SalesTests
 
         Using f As New FormEditSales(EditMode.Delete, id, -1)
             f.Show()
+            ' No at the question keeps the sale and the form.
+            TestDb.Answering(DialogResult.No, Sub() Click(f, "tsbDelete"))
+            Assert.True(f.Visible)
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM T_SALES")))
             TestDb.Answering(DialogResult.Yes, Sub() Click(f, "tsbDelete"))
         End Using
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM T_SALES")))
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM T_SALES_DETAIL")))
+
+        ' A sale saved without lines opens for deletion and its empty grid takes the focus.
+        Using f As New FormEditSales(EditMode.Insert, -1, 1)
+            f.Show()
+            Click(f, "tsbSave")
+        End Using
+        Using f As New FormEditSales(EditMode.Delete, CLng(Scalar("SELECT MAX(SALES_ID) FROM T_SALES")), -1)
+            f.Show()
+            Ctl(Of DataGridView)(f, "dgv").Focus()
+            Assert.True(Ctl(Of DataGridView)(f, "dgv").Focused)
+        End Using
     End Sub
 
     <Fact>

@@ -304,6 +304,7 @@ Public Class FormEditSales
 
     Private Sub dgv_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv.Enter
         Me.KeyPreview = False
+        If 0 = Me.dgv.Rows.Count Then Exit Sub
         Dim selectedRow As DataGridViewRow = Nothing
         If 0 >= Me.dgv.SelectedRows.Count Then
             selectedRow = Me.dgv.Rows(0)
@@ -647,7 +648,7 @@ Public Class FormEditSales
             Case EditMode.Insert, EditMode.Update
                 If False = Me.SaveData() Then Exit Sub
             Case EditMode.Delete
-                Me.DeleteData()
+                If False = Me.DeleteData() Then Exit Sub
         End Select
         ' IsChanged is cleared before closing so the form does not count the data as unsaved.
         Me.IsChanged = False
@@ -770,14 +771,14 @@ Public Class FormEditSales
         Next
     End Sub
 
-    Private Sub DeleteData()
-        If False = DataBase.CheckWritePermission(True) Then Return
+    Private Function DeleteData() As Boolean
+        If False = DataBase.CheckWritePermission(True) Then Return False
 
         Dim cnf As String = _
 "現在表示中のデータを削除します。
 
 よろしいですか？"
-        If MsgBox(cnf, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, Me.Text) <> MsgBoxResult.Yes Then Exit Sub
+        If MsgBox(cnf, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, Me.Text) <> MsgBoxResult.Yes Then Return False
         Dim data As New Dictionary(Of String, Object)
         ' The header and its detail lines are deleted by the same SALES_ID over one write
         ' connection with a single Commit.
@@ -788,7 +789,8 @@ Public Class FormEditSales
             ma.Commit()
         End Using
         SystemSounds.Asterisk.Play()
-    End Sub
+        Return True
+    End Function
     Private Function CheckInputData() As Boolean
         Dim message As String = ""
 
