@@ -133,6 +133,28 @@ Public Class CustomerTests
     End Sub
 
     <Fact>
+    Public Sub SecondClickOnALinkStartsItsRename()
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
+        IO.File.WriteAllText(file, "a")
+        Using f As New Form(), ua As New ucAttachment(), lvXml As New ListView(), ils As New ImageList(), ill As New ImageList()
+            Utility.Attachment.SetItemToListView({file}, lvXml, ils, ill, False, Nothing)
+            ua.ReadOnly = False
+            f.Controls.Add(ua)
+            f.Show()
+            ua.SetItems(Utility.Attachment.GetXMLFromListView(lvXml))
+            Dim lv As ListView = Ctl(Of ListView)(ua, "lv")
+            Dim edited As Boolean = False
+            AddHandler lv.BeforeLabelEdit, Sub() edited = True
+            lv.Items(0).Selected = True
+            Dim click As Reflection.MethodInfo = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            click.Invoke(lv, {EventArgs.Empty})
+            Assert.False(edited)
+            click.Invoke(lv, {EventArgs.Empty})
+            Assert.True(edited)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub BulkEditChangesEverySelectedCustomer()
         TestDb.Fresh()
         AddCustomer(101, "一", "ｲﾁ", "", "")

@@ -268,9 +268,9 @@ Public Class Attachment
     ''' <param name="isEditing"></param>
     ''' <remarks></remarks>
     Public Shared Sub RenameListViewItem(ByVal lv As ListView _
-                                      , ByVal prev_selected_item As ListViewItem _
+                                      , ByRef prev_selected_item As ListViewItem _
                                       , ByVal mb As MouseButtons _
-                                      , ByVal isEditing As Boolean)
+                                      , ByRef isEditing As Boolean)
         ' DblClickでなんかブラウザが立ち上がるので
         If lv.SelectedItems.Count = 1 AndAlso mb = Windows.Forms.MouseButtons.Left Then
             If Not prev_selected_item Is Nothing AndAlso prev_selected_item.Equals(lv.SelectedItems.Item(0)) Then
